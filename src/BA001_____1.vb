@@ -1,0 +1,315 @@
+Public Class BA001_緩衝包材1
+    Private Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hWnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+
+    Sub New()
+        ' The UI culture is set before InitializeComponent so that the list items, tooltips and
+        ' resource strings load in the chosen language. An empty setting keeps the thread's
+        ' current culture.
+        DrawStar1.LanguageID = ""
+        
+        DrawStar1.LanguageID = My.Settings.Language
+        If DrawStar1.LanguageID <> "" Then
+            System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(DrawStar1.LanguageID)
+        End If
+
+        InitializeComponent()
+        ' 在 InitializeComponent() 呼叫之後加入任何初始設定。
+        Select Case DrawStar1.LanguageID
+            Case "zh-TW"
+            Case "zh-CN"
+            Case "en-US"
+        End Select
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        執行()
+    End Sub
+
+    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
+        Dim rm As System.Resources.ResourceManager
+        rm = My.Resources.ResourceManager
+        ' The selected text is compared with localized resource strings, so list items and
+        ' resources must resolve under the same UI culture. Text matching no case leaves the
+        ' previous preview image in place.
+        Select Case ListBox1.Text
+            Case My.Resources.袖套
+                PictureBox1.Image = My.Resources.袖套立體白底
+            Case My.Resources.雙蓋盒1
+                PictureBox1.Image = My.Resources.pic_雙蓋盒立體圖不同邊
+            Case My.Resources.雙蓋盒2
+                PictureBox1.Image = My.Resources.pic_雙蓋盒立體圖同邊
+            Case My.Resources.上蓋插底盒
+                PictureBox1.Image = My.Resources.上蓋插底盒立體圖
+            Case My.Resources.上蓋勾插底盒
+                PictureBox1.Image = My.Resources.PIC_上蓋勾插底盒
+            Case My.Resources.上蓋糊底盒
+                PictureBox1.Image = My.Resources.上蓋糊底盒立體圖
+            Case My.Resources.斜蓋盒插底型
+                PictureBox1.Image = My.Resources.斜蓋盒插底立體圖
+            Case My.Resources.斜蓋盒勾插底型
+                PictureBox1.Image = My.Resources.pci_斜蓋盒勾插底立體圖
+            Case My.Resources.斜蓋盒糊底型
+                PictureBox1.Image = My.Resources.斜蓋盒糊底立體圖
+            Case My.Resources.上掀式展示盒標準型
+                PictureBox1.Image = My.Resources.上掀式展示盒標準型立體圖
+            Case My.Resources.上掀式展示盒內插型
+                PictureBox1.Image = My.Resources.上掀式展示盒內插型立體圖
+            Case My.Resources.上掀式展示盒平面型
+                PictureBox1.Image = My.Resources.上掀式展示盒平面型立體圖
+            Case My.Resources.上掀盒母子扣平面型
+                PictureBox1.Image = My.Resources.上掀盒母子扣平面型立體圖
+            Case My.Resources.上掀盒母子扣標準型
+                PictureBox1.Image = My.Resources.上掀盒母子扣標準型立體圖
+            Case My.Resources.上掀式襯底盒標準型
+                PictureBox1.Image = My.Resources.上掀式襯底盒標準型立體圖
+            Case My.Resources.上掀式襯底盒內插型
+                PictureBox1.Image = My.Resources.上掀式襯底盒內插型立體圖
+            Case My.Resources.上掀式襯底盒平面型
+                PictureBox1.Image = My.Resources.上掀式襯底盒平面型立體圖
+            Case My.Resources.手提盒塑膠提把插底型
+                PictureBox1.Image = My.Resources.PIC_塑膠提把手提盒插底立體圖
+            Case My.Resources.手提盒塑膠提把勾插底型
+                PictureBox1.Image = My.Resources.PIC_塑膠提把手提盒勾插底立體圖
+            Case My.Resources.手提盒塑膠提把糊底型
+                PictureBox1.Image = My.Resources.PIC_塑膠提把手提盒糊底立體圖
+            Case My.Resources.手提盒一體成型插底型
+                PictureBox1.Image = My.Resources.一體成型手提盒插底立體圖
+            Case My.Resources.手提盒一體成型勾插底型
+                PictureBox1.Image = My.Resources.PIC_一體成型手提盒勾插底立體圖
+            Case My.Resources.手提盒一體成型糊底型
+                PictureBox1.Image = My.Resources.一體成型手提盒糊底立體圖
+            Case My.Resources.手提盒一體成型II插底型
+                PictureBox1.Image = My.Resources.手提盒II一體成型插底
+            Case My.Resources.手提盒一體成型II勾插底型
+                PictureBox1.Image = My.Resources.PIC_手提盒II一體成型勾插底立體圖
+            Case My.Resources.手提盒一體成型II糊底型
+                PictureBox1.Image = My.Resources.手提盒II一體成型糊底
+            Case My.Resources.吊掛盒插底型
+                PictureBox1.Image = My.Resources.吊掛盒插底立體圖
+            Case My.Resources.吊掛盒勾插底型
+                PictureBox1.Image = My.Resources.pic_吊掛盒勾插底型立體圖
+            Case My.Resources.吊掛盒糊底型
+                PictureBox1.Image = My.Resources.吊掛盒糊底立體圖
+            Case My.Resources.吊掛盒雙蓋型
+                PictureBox1.Image = My.Resources.吊掛盒雙蓋立體圖
+            Case My.Resources.吊掛斜邊盒插底型
+                PictureBox1.Image = My.Resources.吊掛斜邊盒插底立體圖
+            Case My.Resources.吊掛斜邊盒勾插底型
+                PictureBox1.Image = My.Resources.pic_吊掛斜邊盒勾插底立體圖
+            Case My.Resources.吊掛斜邊盒糊底型
+                PictureBox1.Image = My.Resources.吊掛斜邊盒糊底立體圖
+            Case My.Resources.吊掛斜邊盒蓋底型
+                PictureBox1.Image = My.Resources.吊掛斜邊盒蓋底立體圖
+            Case My.Resources.上掀式黏貼盒
+                PictureBox1.Image = My.Resources.上掀式黏貼盒立體圖
+            Case My.Resources.天地蓋盒標準型
+                PictureBox1.Image = My.Resources.天地蓋盒標準型立體圖
+            Case My.Resources.天地蓋盒摺邊型
+                PictureBox1.Image = My.Resources.天地蓋盒摺邊型立體圖
+            Case My.Resources.開窗蓋盒
+                PictureBox1.Image = My.Resources.開窗蓋盒立體圖
+            Case My.Resources.開窗蓋盒上蓋對摺
+                PictureBox1.Image = My.Resources.PIC_開窗蓋盒上蓋對摺立體圖
+            Case My.Resources.立體摺邊盒
+                PictureBox1.Image = My.Resources.立體摺邊蓋盒
+            Case My.Resources.裝瓶盒
+                PictureBox1.Image = My.Resources.裝瓶盒立體圖
+            Case My.Resources.三角盒
+                PictureBox1.Image = My.Resources.三角盒立體圖
+            Case My.Resources.心形鎖盒插底型
+                PictureBox1.Image = My.Resources.心鎖盒插底型立體圖
+            Case My.Resources.心形鎖盒勾插底型
+                PictureBox1.Image = My.Resources.pic_心鎖盒勾插立體圖
+            Case My.Resources.心形鎖盒蓋底型
+                PictureBox1.Image = My.Resources.心鎖盒蓋底型立體圖
+            Case My.Resources.心形鎖盒糊底型
+                PictureBox1.Image = My.Resources.心鎖盒糊底型立體圖
+            Case My.Resources.六面盒
+                PictureBox1.Image = My.Resources.六面盒立體圖
+            Case My.Resources.方形中摺盒
+                PictureBox1.Image = My.Resources.方形中摺盒立體圖1
+            Case My.Resources.外箱A1型
+                PictureBox1.Image = My.Resources.PIC_外箱A1型立體圖
+            Case My.Resources.外箱A5型
+                PictureBox1.Image = My.Resources.PIC_外箱A5型立體圖
+            Case My.Resources.外箱上A1下A5型
+                PictureBox1.Image = My.Resources.PIC_外箱上A1下A5立體圖
+            Case My.Resources.外箱A1型斜邊
+                PictureBox1.Image = My.Resources.PIC_外箱A1型斜邊立體圖
+            Case My.Resources.外箱A1型斜邊手指孔
+                PictureBox1.Image = My.Resources.PIC_外箱A1型斜邊手指孔立體圖
+            Case My.Resources.展示盒插底型
+                PictureBox1.Image = My.Resources.PIC_展示盒_插底立體圖
+            Case My.Resources.展示盒勾插底型
+                PictureBox1.Image = My.Resources.PIC_展示盒_勾插底立體圖
+            Case My.Resources.展示盒糊底型
+                PictureBox1.Image = My.Resources.PIC_展示盒_糊底立體圖
+            Case My.Resources.開放盒型1
+                PictureBox1.Image = My.Resources.PIC_開放盒型立體圖cdr
+            Case My.Resources.畚箕盒I
+                PictureBox1.Image = My.Resources.pic_笨斗盒立體圖
+            Case My.Resources.畚箕盒II
+                PictureBox1.Image = My.Resources.pic_笨斗盒立體圖2
+            Case My.Resources.吊掛盒橫式開口
+                PictureBox1.Image = My.Resources.pic_橫式吊掛盒立體圖
+            Case My.Resources.三角盒金字塔型
+                PictureBox1.Image = My.Resources.pic_三角盒金字塔型立體圖
+            Case My.Resources.屋頂盒
+                PictureBox1.Image = My.Resources.PIC_屋頂盒立體圖
+            Case My.Resources.三角盒開放式
+                PictureBox1.Image = My.Resources.PIC_三角盒開放式立體
+            Case My.Resources.多邊酒盒
+                PictureBox1.Image = My.Resources.pic_多邊酒盒立體圖
+            Case My.Resources.立方盒
+                PictureBox1.Image = My.Resources.pic_立方盒立體圖
+            Case My.Resources.錐形盒
+                PictureBox1.Image = My.Resources.PIC_錐形盒立體圖
+            Case My.Resources.吊掛中吊盒勾插底型
+                PictureBox1.Image = My.Resources.吊掛中吊盒立體圖勾插底
+            Case My.Resources.吊掛中吊盒插底型
+                PictureBox1.Image = My.Resources.吊掛中吊盒立體圖插底
+            Case My.Resources.吊掛中吊盒糊底型
+                PictureBox1.Image = My.Resources.吊掛中吊盒立體圖糊底
+              
+        End Select
+        ' When SoftFunction is 0, Button1 is hidden. The other branch only sets Enabled, so a
+        ' button hidden earlier stays hidden.
+        If DrawStar1.SoftFunction = 0 Then
+            If Button1 Is Nothing Then
+            Else
+                Button1.Visible = False
+            End If
+        Else
+            Button1.Enabled = True
+        End If
+        rm = Nothing
+
+    End Sub
+
+    ''' <summary>
+    ''' The main window is restored before this form is disposed. After Dispose this instance cannot
+    ''' be shown again.
+    ''' </summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        A000_IconMain.WindowState = FormWindowState.Normal
+        A000_IconMain.Show()
+        Me.Dispose()
+    End Sub
+
+    Private Sub StarUp_frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+
+        ' Val returns 0 for missing or non-numeric settings, so unreadable values fall through to
+        ' the defaults below.
+        DrawStar1.KnifeC = Val(GetEnlyinf("Knife_C", "DrawStarSet", 0))
+        DrawStar1.KnifeM = Val(GetEnlyinf("Knife_M", "DrawStarSet", 0))
+        DrawStar1.KnifeY = Val(GetEnlyinf("Knife_Y", "DrawStarSet", 0))
+        DrawStar1.KnifeK = Val(GetEnlyinf("Knife_K", "DrawStarSet", 0))
+        DrawStar1.KnifeWidth = Val(GetEnlyinf("Knife_LineWidth", "DrawStarSet", 0))
+        ' A width of 0 becomes 0.2, so a stored width of zero cannot be kept.
+        If DrawStar1.KnifeWidth = 0 Then DrawStar1.KnifeWidth = 0.2
+        ' If all four knife-line CMYK values are zero, the colour becomes C=100, M=0, Y=100, K=0.
+        ' An all-zero colour is therefore never used for knife lines.
+        If DrawStar1.KnifeC = 0 And DrawStar1.KnifeM = 0 And DrawStar1.KnifeY = 0 And DrawStar1.KnifeK = 0 Then
+            DrawStar1.KnifeY = 100
+            DrawStar1.KnifeC = 100
+        End If
+        '//////////彩稿線色//////////////
+        DrawStar1.KlineC = Val(GetEnlyinf("Kline_C", "DrawStarSet", 0))
+        DrawStar1.KlineM = Val(GetEnlyinf("Kline_M", "DrawStarSet", 0))
+        DrawStar1.KlineY = Val(GetEnlyinf("Kline_Y", "DrawStarSet", 0))
+        DrawStar1.KlineK = Val(GetEnlyinf("Kline_K", "DrawStarSet", 0))
+        DrawStar1.KlineWidth = Val(GetEnlyinf("Line_LineWidth", "DrawStarSet", 0))
+        If DrawStar1.KlineWidth = 0 Then DrawStar1.KlineWidth = 0.2
+        ' An all-zero artwork-line colour becomes pure black, K=100.
+        If DrawStar1.KlineC = 0 And DrawStar1.KlineM = 0 And DrawStar1.KlineY = 0 And DrawStar1.KlineK = 0 Then
+            DrawStar1.KlineK = 100
+        End If
+        ' Setting the index raises SelectedIndexChanged, which shows the first preview and applies
+        ' the Button1 visibility rule at load. This needs at least one list item, otherwise an
+        ' ArgumentOutOfRangeException is thrown.
+        ListBox1.SelectedIndex = 0
+
+    End Sub
+
+    Private Sub Button1_ControlAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Button1.ControlAdded
+
+    End Sub
+
+    Private Sub StarUp_frm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        Dim cancel As Boolean = eventArgs.Cancel
+        Dim closeReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
+        ' Settings are saved before the confirmation prompt, so they are saved even when the user
+        ' cancels closing.
+        My.Settings.Save()
+        ' Answering No sets Cancel, which keeps the form open.
+        If MsgBox(My.Resources.確定要結束嗎, vbYesNo) = vbNo Then
+            eventArgs.Cancel = True
+        Else
+        End If
+
+    End Sub
+
+    Private Sub StarUp_frm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    End Sub
+
+    Sub 執行()
+        盒型item()
+    End Sub
+
+    ''' <summary>
+    ''' SoftTitle is set by Button60 to Button63. The three bracket types only show the
+    ''' professional-edition message. The liner type opens its design screen and hides this form
+    ''' without disposing it. Any other value does nothing, so Button1 has no effect until a type
+    ''' button has been pressed.
+    ''' </summary>
+    Sub 盒型item()
+        Select Case DrawStar1.SoftTitle
+            Case My.Resources.左右支架型一, My.Resources.左右支架型二, My.Resources.左右支架型三
+                MsgBox("抱歉，這是專業版功能")
+                Exit Sub
+            Case My.Resources.盒內襯底
+                GA004_Frm_隔板襯底.Show()
+                Me.Hide()
+            Case Else
+        End Select
+
+    End Sub
+
+    Private Sub PictureBox16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub Panel2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint
+
+    End Sub
+
+    ''' <summary>
+    ''' Only SoftTitle is recorded here. The choice takes effect when Button1 runs 盒型item.
+    ''' </summary>
+    Private Sub Button60_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button60.Click
+        DrawStar1.SoftTitle = My.Resources.左右支架型一
+    End Sub
+
+    Private Sub Button61_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button61.Click
+        DrawStar1.SoftTitle = My.Resources.左右支架型二
+    End Sub
+
+    Private Sub Button62_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button62.Click
+        DrawStar1.SoftTitle = My.Resources.左右支架型三
+    End Sub
+
+    Private Sub Button63_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button63.Click
+        DrawStar1.SoftTitle = My.Resources.盒內襯底
+    End Sub
+
+    ''' <summary>
+    ''' This one handler serves all four type buttons. It copies each button's tooltip into
+    ''' MessageLabel, so the tooltip text in the resources also serves as the status message.
+    ''' </summary>
+    Private Sub Button63_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button63.MouseHover, Button62.MouseHover, Button61.MouseHover, Button60.MouseHover
+        MessageLabel.Text = ToolTip1.GetToolTip(sender)
+    End Sub
+
+   
+End Class
