@@ -6,14 +6,12 @@ Public Class BA001_卷宗夾
     Private Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hWnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
     Sub New()
 
-        With DrawStar1
-            .LanguageID = ""
-            .LanguageID = My.Settings.Language
-            ' The UI culture must be set before InitializeComponent, because the resource manager
-            ' picks captions, list items and tooltips by the current UI culture. An empty Language
-            ' setting leaves the thread's culture as it is.
-            If .LanguageID <> "" Then System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(.LanguageID)
-        End With
+        DrawStar1.LanguageID = ""
+        DrawStar1.LanguageID = My.Settings.Language
+        ' The UI culture must be set before InitializeComponent, because the resource manager
+        ' picks captions, list items and tooltips by the current UI culture. An empty Language
+        ' setting leaves the thread's culture as it is.
+        If DrawStar1.LanguageID <> "" Then System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(DrawStar1.LanguageID)
 
         ' 此為設計工具所需的呼叫。
         InitializeComponent()

@@ -8,6 +8,16 @@ Module DrawStar1
     Public Kline_X(20) As Single
     Public Kline_Y(20) As Single
     Public SoftFunction As Short
+    ''' <summary>
+    ''' The editions that SoftFunction holds. It stays 0, the trial edition, until something sets it.
+    ''' </summary>
+    Public Enum SubSoftFunction
+        體驗版 = 0
+        一般版
+        garratra
+        標準印刷
+        打版師
+    End Enum
     Public LanguageID As String
     Public BlanceTime As Integer
     Public Corelvision As String
@@ -613,6 +623,12 @@ Module DrawStar1
             Result = False
         End If
         Return Result
+    End Function
+    ''' <summary>
+    ''' Reads a saved setting of the program, DefaultValue when there is none.
+    ''' </summary>
+    Public Function GetEnlyinf(ByVal Key As String, ByVal Section As String, ByVal DefaultValue As Object) As String
+        Return GetSetting("PribeNia", Section, Key, CStr(DefaultValue))
     End Function
     Public Sub 呼叫下載程式(ByVal Filename As String)
         Dim Form As F135_外掛下載程式

@@ -17,6 +17,18 @@ Module Module1
     ''' them run. LineGOB replaces it every time it is called.
     ''' </summary>
     Public crv As Object    '曲線集
+
+    ''' <summary>
+    ''' Binds DRAW to the drawing application of the chosen version (DrawStar1.CorelVer). Returns False,
+    ''' after telling the user, when it cannot be started.
+    ''' </summary>
+    Public Function OpenDRAW() As Boolean
+        On Error GoTo NoDraw
+        DRAW = CreateObject(DrawStar1.CorelVer)
+        Return True
+NoDraw: MsgBox("啟動 DRAW  失敗,請先確認您的系統有安裝這個版本的DRAW, 或者,您可以嘗試先啟動DRAW 再執行DrawStar " & Chr(13) & Chr(10), , )
+        Return False
+    End Function
     ''' <summary>
     ''' The Dh arguments of the BoxEarNew routines are compared against these, and some branches
     ''' also test the literal 2.
@@ -908,7 +920,7 @@ Module Module1
     ''' gives CMYK 100/100/100/100. The width is DrawStar1.KlineWidth / 10 for all three; example, 3
     ''' gives 0.3.
     ''' </summary>
-    Public Sub SetOutLineColor1(ByRef R As Short, ByVal sP As Object)
+    Public Sub SetOutLineColor(ByRef R As Short, ByVal sP As Object)
         If R = 0 Then
             With sP.Outline.Color
                 .CMYKAssign(DrawStar1.KnifeC, DrawStar1.KnifeM, DrawStar1.KnifeY, DrawStar1.KnifeK)

@@ -4,7 +4,7 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Partial Module mainModule
     Public Sub Main()
-
+        Application.Run(A000_IconMain)
     End Sub
 
     Public Sub PastSide(ByVal x As Single, ByVal y As Single, ByVal L As Single, ByVal w As Single, ByVal RL As String)

@@ -45,7 +45,7 @@ Partial Module mainModule
     '舌扣 'Up updown取值 up 或 UnTONGUE,Cr为圆角半径
     'Tw,Th 为槽宽 槽深 Cr为外圆角圆弧 ,Up取值 为上"up" 或下 "down"值
     Function TongueBuckle(ByVal X1 As Single, ByVal y1 As Single, ByVal Th As Single, ByVal tw As Single,
-                      ByVal Cr As Single, ByVal UpDown As String)
+                      ByVal Cr As Single, ByVal UpDown As String, Optional ByVal HandBack As Boolean = False)
         Dim Result(10)
 
         Dim ObjX(20) As Single
@@ -108,8 +108,6 @@ Partial Module mainModule
                 LineGO1(ObjX, ObjY, 5, 7, 0)
 
 
-                LineGO1(ObjX, ObjY, 8, 9, 1)
-                LineGO1(ObjX, ObjY, 10, 11, 1)
 
             Case Else
                 ObjX(0) = X1
@@ -152,14 +150,29 @@ Partial Module mainModule
                 LineGO1(ObjX, ObjY, 5, 7, 0)
 
 
-                LineGO1(ObjX, ObjY, 8, 9, 1)
-                LineGO1(ObjX, ObjY, 10, 11, 1)
 
         End Select
+        ' HandBack leaves the two cross lines to the caller in DrawStar1.Kline_X/Kline_Y 1-4.
+        If HandBack Then
+            For i As Integer = 1 To 4
+                DrawStar1.Kline_X(i) = ObjX(i + 7) : DrawStar1.Kline_Y(i) = ObjY(i + 7)
+            Next
+        Else
+            LineGO1(ObjX, ObjY, 8, 9, 1)
+            LineGO1(ObjX, ObjY, 10, 11, 1)
+        End If
 
         Return Result(9)
 
 
+    End Function
+
+    ''' <summary>
+    ''' TongueBuckle drawn into crv, its two cross lines handed back in DrawStar1.Kline_X/Kline_Y 1-4.
+    ''' </summary>
+    Function TongueBuckle1(ByVal X1 As Single, ByVal y1 As Single, ByVal Th As Single, ByVal tw As Single,
+                      ByVal Cr As Single, ByVal UpDown As String)
+        Return TongueBuckle(X1, y1, Th, tw, Cr, UpDown, True)
     End Function
 
 #Region "暂存区"

@@ -91,7 +91,8 @@ Partial Module mainModule
         Return Shape(2)
     End Function
     Sub UP_lid(ByRef x As Single, ByRef y As Single, ByRef w As Single, ByRef H As Single, _
-               ByRef InsertSize As Single, ByRef Tw As Single, ByRef UD As Short)
+               ByRef InsertSize As Single, ByRef Tw As Single, ByRef UD As Short,
+               Optional ByVal KX() As Single = Nothing, Optional ByVal KY() As Single = Nothing)
         Dim XL(30) As Single, Yl(30) As Single
         Dim LR As Single
         Dim RadToDiretion As Single
@@ -134,7 +135,24 @@ Partial Module mainModule
                 LineGO1(XL, Yl, 14, 16, 0)
                 ' The fold line sits 0.1 below the fold. With Tw=0 it is a plain line, otherwise
                 ' it is a tongue spanning XL(9) to XL(10).
-                If Tw = 0 Then LineGO1(XL, Yl, 9, 10, 1) Else ToungLineHolu(XL(9), Yl(9), XL(10) - XL(9), Tw, "up")
+                If KX IsNot Nothing Then
+                    ' The fold is handed back in KX/KY: points 1-2, or 1-4 around the tongue,
+                    ' which alone is drawn.
+                    KX(1) = XL(9) : KY(1) = Yl(9) : KX(2) = XL(10) : KY(2) = Yl(10)
+                    If Tw <> 0 Then
+                        KX(2) = XL(9) + (XL(10) - XL(9) - Tw) / 2 : KX(3) = XL(10) : KY(3) = Yl(10)
+                        KX(4) = KX(2) + Tw : KY(4) = Yl(10)
+                        XL(17) = KX(2) : Yl(17) = Yl(9)
+                        XL(18) = XL(17) + 0.1 : Yl(18) = Yl(17) + 0.2
+                        XL(19) = KX(4) - 0.1 : Yl(19) = Yl(18)
+                        XL(20) = KX(4) : Yl(20) = Yl(17)
+                        LineGO1(XL, Yl, 17, 20, 0)
+                    End If
+                ElseIf Tw = 0 Then
+                    LineGO1(XL, Yl, 9, 10, 1)
+                Else
+                    ToungLineHolu(XL(9), Yl(9), XL(10) - XL(9), Tw, "up")
+                End If
             ' Case 1 mirrors case 0 downward and to the left.
             Case 1
                 XL(1) = x : Yl(1) = y
@@ -168,6 +186,14 @@ Partial Module mainModule
                 If Tw = 0 Then LineGO(XL, Yl, 9, 10, 1) Else ToungLineHolu(XL(9), Yl(9), XL(9) - XL(10), Tw, "down")
         End Select
     End Sub
+    ''' <summary>
+    ''' UP_lid that hands its fold back in KX/KY instead of drawing it.
+    ''' </summary>
+    Function UP_lid1(ByVal x As Single, ByVal y As Single, ByVal w As Single, ByVal H As Single,
+                     ByVal InsertSize As Single, ByVal Tw As Single, ByVal UD As Short, ByVal KX() As Single, ByVal KY() As Single)
+        UP_lid(x, y, w, H, InsertSize, Tw, UD, KX, KY)
+        Return Nothing
+    End Function
     Function CheckCorel() As Boolean
         CheckCorel = True
 

@@ -24,6 +24,14 @@ Partial Module mainModule
 
     End Sub
 
+    ''' <summary>
+    ''' A box of width w and height h from (x, y) with corners of the given roundness, left in
+    ''' DrawStar1.s1.
+    ''' </summary>
+    Public Sub 圓角方框(ByVal x As Single, ByVal y As Single, ByVal w As Single, ByVal h As Single, ByVal Corner As Integer)
+        DrawStar1.s1 = DRAW.ActiveLayer.CreateRectangle(x, y, x + w, y + h, Corner, Corner, Corner, Corner)
+    End Sub
+
     '#####----------插孔
     Public Function 插孔(ByVal X As Single, ByVal Y As Single, ByVal H As Single, ByVal W As Single, ByVal HorV As Integer)
         Dim temp As Object = DRAW.ActiveSelectionRange

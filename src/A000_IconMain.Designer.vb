@@ -1,0 +1,43 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class A000_IconMain
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Btn外箱 = New System.Windows.Forms.Button
+        Me.SuspendLayout()
+        '
+        'Btn外箱
+        '
+        Me.Btn外箱.Location = New System.Drawing.Point(12, 12)
+        Me.Btn外箱.Name = "Btn外箱"
+        Me.Btn外箱.Size = New System.Drawing.Size(120, 40)
+        Me.Btn外箱.Text = "外箱"
+        Me.Btn外箱.UseVisualStyleBackColor = True
+        '
+        'A000_IconMain
+        '
+        Me.ClientSize = New System.Drawing.Size(400, 64)
+        Me.Controls.Add(Me.Btn外箱)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.MaximizeBox = False
+        Me.Name = "A000_IconMain"
+        Me.Text = "PribeNia"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Btn外箱 As System.Windows.Forms.Button
+End Class

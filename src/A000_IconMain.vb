@@ -1,0 +1,14 @@
+''' <summary>
+''' The main window: one button for each category window. Opening one minimises this window, and
+''' closing this window ends the program.
+''' </summary>
+Public Class A000_IconMain
+    Private Sub 開啟(ByVal Category As Form)
+        Me.WindowState = FormWindowState.Minimized
+        Category.Show()
+    End Sub
+
+    Private Sub Btn外箱_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn外箱.Click
+        開啟(BA001_外箱)
+    End Sub
+End Class
