@@ -17,12 +17,21 @@ Partial Class A000_IconMain
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.Btn盒型 = New System.Windows.Forms.Button
         Me.Btn外箱 = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
+        'Btn盒型
+        '
+        Me.Btn盒型.Location = New System.Drawing.Point(12, 12)
+        Me.Btn盒型.Name = "Btn盒型"
+        Me.Btn盒型.Size = New System.Drawing.Size(120, 40)
+        Me.Btn盒型.Text = "盒型"
+        Me.Btn盒型.UseVisualStyleBackColor = True
+        '
         'Btn外箱
         '
-        Me.Btn外箱.Location = New System.Drawing.Point(12, 12)
+        Me.Btn外箱.Location = New System.Drawing.Point(138, 12)
         Me.Btn外箱.Name = "Btn外箱"
         Me.Btn外箱.Size = New System.Drawing.Size(120, 40)
         Me.Btn外箱.Text = "外箱"
@@ -31,6 +40,7 @@ Partial Class A000_IconMain
         'A000_IconMain
         '
         Me.ClientSize = New System.Drawing.Size(400, 64)
+        Me.Controls.Add(Me.Btn盒型)
         Me.Controls.Add(Me.Btn外箱)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
@@ -39,5 +49,6 @@ Partial Class A000_IconMain
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents Btn盒型 As System.Windows.Forms.Button
     Friend WithEvents Btn外箱 As System.Windows.Forms.Button
 End Class

@@ -8,6 +8,10 @@ Public Class A000_IconMain
         Category.Show()
     End Sub
 
+    Private Sub Btn盒型_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn盒型.Click
+        開啟(BA000_Box)
+    End Sub
+
     Private Sub Btn外箱_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn外箱.Click
         開啟(BA001_外箱)
     End Sub

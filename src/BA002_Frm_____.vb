@@ -358,6 +358,8 @@ Sub 插底糊底盒()
 
     Else
         '糊右邊翻邊
+        Bx(1) = Ax(21)
+        By(1) = Ay(20) - Yb
         Call PastSide(Ax(20), Ay(20) - Yb, SH - Yb, InsertSize, "R") '糊舌
     End If
 
@@ -494,9 +496,9 @@ Sub 裁切線()
         Call DrawLineArta1(Ax(20), Ay(1) + SH + InsertSize, 3)
 
         If PastLeftCheck.Checked = True Then
-            Call DrawLineArta1(Ax(21), Ay(1), 3)
-        Else
             Call DrawLineArta1(Ax(1) - InsertSize, Ay(1), 3)
+        Else
+            Call DrawLineArta1(Ax(21), Ay(1), 3)
         End If
 
         Call DrawLineArta1(Ax(5) + InsertSize / 2, Ay(5), 2)
@@ -506,9 +508,9 @@ Sub 裁切線()
         Call DrawLineArta1(Ax(23), Ay(23), 2)
 
         If PastLeftCheck.Checked = True Then
-            Call DrawLineArta1(Ax(23) + InsertSize, Ay(23), 0)
-        Else
             Call DrawLineArta1(Ax(57) - InsertSize, Ay(57), 0)
+        Else
+            Call DrawLineArta1(Ax(23) + InsertSize, Ay(23), 0)
         End If
 
         Call DrawLineArta1(Ax(23), Ay(55), 0)

@@ -73,7 +73,7 @@ Public Class BA023_Frm_外箱
                 Call DrawLineArta1(AX(4), AY(4) + H2, 2)
                 Call DrawLineArta1(AX(4), AY(5) - H5, 2) '修整左側上加一斷
             Case Else
-                Call DrawLineArta1(AX(4), AY(4) - H5, 2)
+                Call DrawLineArta1(AX(4), AY(5) - H5, 2)
         End Select
         Call DrawLineArta1(AX(4), AY(4) + H1, 2)
         Call DrawLineArta1(AX(4), AY(4), 2)
@@ -144,7 +144,7 @@ Public Class BA023_Frm_外箱
         ElseIf RadioButtonA3A.Checked Then
             PaperDep = 0.35
         Else
-            PaperDep = Val(Tex_PaperDepthA.Text / 10)
+            PaperDep = Val(Tex_PaperDepthA.Text) / 10
         End If
         InsertSize = 零件.取得糊邊尺寸(DrawStar1.sh)
         Dim K_Line1(10) As Single

@@ -307,15 +307,15 @@ Public Class BA022_Frm_方形中摺盒
         ' active layer is the artwork layer.
         k線()
 
-        If BuldChk.Checked = True Then
+        If Chk_Buld_A.Checked = True Then
             製稿圖層()
         End If
 
-        If GuideLineChk.Checked = True Then
+        If Chk_GuideLine_A.Checked = True Then
             導線()
         End If
 
-        If CutLineChk.Checked = True Then
+        If Chk_CutLine_A.Checked = True Then
             裁切線()
         End If
 
