@@ -489,11 +489,11 @@ Sub 裁切線()
         Crv = DRAW.ActiveDocument.CreateCurve
         sX = DRAW.ActiveLayer.CreateLineSegment(Ax(0), Ay(0), Ax(0), Ay(0))
 
-        Call DrawLineArta1(Ax(1), Ay(1) + SH + InsertSize, 3)
-        Call DrawLineArta1(Ax(8), Ay(1) + SH + InsertSize, 3)
-        Call DrawLineArta1(Ax(13), Ay(1) + SH + InsertSize, 3)
-        Call DrawLineArta1(Ax(14), Ay(1) + SH + InsertSize, 3)
-        Call DrawLineArta1(Ax(20), Ay(1) + SH + InsertSize, 3)
+        Call DrawLineArta1(Ax(1), Ay(1) + SL + InsertSize, 3)
+        Call DrawLineArta1(Ax(8), Ay(1) + SL + InsertSize, 3)
+        Call DrawLineArta1(Ax(13), Ay(1) + SL + InsertSize, 3)
+        Call DrawLineArta1(Ax(14), Ay(1) + SL + InsertSize, 3)
+        Call DrawLineArta1(Ax(20), Ay(1) + SL + InsertSize, 3)
 
         If PastLeftCheck.Checked = True Then
             Call DrawLineArta1(Ax(1) - InsertSize, Ay(1), 3)

@@ -102,4 +102,101 @@ Public Class DrawingTests
         Assert.Empty(Layer(Global.PribeNia.My.Resources.裁切線).Shapes)
         Assert.Equal(2, Layer(Global.PribeNia.My.Resources.尺寸台紙).Shapes.Count)
     End Sub
+    ''' <summary>Whether the shape has a two-node subpath between the two points, either way round.</summary>
+    Private Shared Function HasSegment(ByVal Shape As Corel.Shape, ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double) As Boolean
+        Return Shape.Curve.SubPaths.Any(Function(p) p.Nodes.Count = 2 AndAlso
+            ((Near(p.Nodes(0), x1, y1) AndAlso Near(p.Nodes(1), x2, y2)) OrElse (Near(p.Nodes(0), x2, y2) AndAlso Near(p.Nodes(1), x1, y1))))
+    End Function
+
+    Private Shared Function Near(ByVal Node As Double(), ByVal x As Double, ByVal y As Double) As Boolean
+        Return Math.Abs(Node(0) - x) < 0.001 AndAlso Math.Abs(Node(1) - y) < 0.001
+    End Function
+
+    Private Shared Function OpenCarton() As BA023_Frm_外箱
+        Dim category As BA001_外箱 = Forms.BA001_外箱
+        category.Show()
+        category.Button60.PerformClick()
+        category.Button1.PerformClick()
+        Return Forms.BA023_Frm_外箱
+    End Function
+
+    ''' <summary>
+    ''' 300 x 200 x 250 mm, A flute (0.3 cm), glue tab 3 cm: the outline fills the page less 1 cm, and
+    ''' the A flute adds half its thickness to the flap tips.
+    ''' </summary>
+    <Theory>
+    <InlineData("A1", 47.0)>
+    <InlineData("A5", 56.7)>
+    <InlineData("A1A5", 52.0)>
+    Public Sub Carton_DrawsEachStyleWithItsFlapDepths(ByVal Style As String, ByVal Height As Double)
+        Dim design As BA023_Frm_外箱 = OpenCarton()
+        design.RadioA5.Checked = Style = "A5"
+        design.RadioA1A5.Checked = Style = "A1A5"
+        design.RadioA1.Checked = Style = "A1"
+        design.Button1.PerformClick()
+        Assert.Equal({105.0, Height}, PageSize())
+        Assert.Equal({1.0, 0.85, 104.0, Height - 0.85}, Box(CutOutline()))
+        Assert.NotNull(Folds())
+        ' The bottom flap tip is marked on both sides.
+        Dim marks = Layer(Global.PribeNia.My.Resources.裁切線).Shapes.Single()
+        Assert.True(HasSegment(marks, 104.5, 1, 105, 1))
+        Assert.True(HasSegment(marks, 0.5, 1, 0, 1))
+    End Sub
+
+    <Fact>
+    Public Sub Carton_ReadsABlankOwnThicknessAsZero()
+        Dim design As BA023_Frm_外箱 = OpenCarton()
+        design.RadioA5.Checked = True
+        design.RadioButtonA4A.Checked = True
+        design.Tex_PaperDepthA.Text = ""
+        design.Button1.PerformClick()
+        Assert.Equal({105.0, 57.0}, PageSize())
+    End Sub
+
+    <Fact>
+    Public Sub TuckBox_DrawsItsOutlineFoldsAndLabelAsOneGroup()
+        Dim design As BA002_Frm_插底糊底 = OpenBoxType(Function(b) b.Button60)
+        design.Button1.PerformClick()
+        Assert.Equal({26.0, 24.0}, PageSize())
+        Dim group = Layer(Global.PribeNia.My.Resources.尺寸台紙).Shapes.Single(Function(s) s.Kind = "group")
+        Assert.Equal({1.0, 1.0, 25.0, 23.0}, Box(CutOutline()))
+        Assert.Contains(CutOutline(), group.Shapes)
+        Assert.Contains(Folds(), group.Shapes)
+        Assert.Contains(Layer(Global.PribeNia.My.Resources.尺寸台紙).Shapes, Function(s) s.Kind = "text" AndAlso s.Text.EndsWith("50 X 60 X 100mm"))
+    End Sub
+
+    ''' <summary>Cut marks and dimensions stay on the page whichever side the glue flap is on.</summary>
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub TuckBox_PutsTheGlueFlapMarksBesideTheGlueFlap(ByVal GlueLeft As Boolean)
+        Dim design As BA002_Frm_插底糊底 = OpenBoxType(Function(b) b.Button61)
+        design.PastLeftCheck.Checked = GlueLeft
+        design.PastRightCheck.Checked = Not GlueLeft
+        design.Button1.PerformClick()
+        For Each name In {Global.PribeNia.My.Resources.裁切線, Global.PribeNia.My.Resources.尺寸標示}
+            For Each node In Layer(name).Shapes.SelectMany(Function(s) s.Curve.Nodes)
+                Assert.InRange(node(0), 0, 26)
+                Assert.InRange(node(1), 0, 24)
+            Next
+        Next
+        Dim flapEdge As Double = If(GlueLeft, 1, 25)
+        Dim marks = Layer(Global.PribeNia.My.Resources.裁切線).Shapes.Single()
+        Assert.True(HasSegment(marks, flapEdge, 15.5, flapEdge, 15))
+        Assert.True(HasSegment(marks, flapEdge, 4.5, flapEdge, 4))
+    End Sub
+
+    ''' <summary>With the tongue buckle, the lid fold and the buckle's cross lines are folds, not cuts.</summary>
+    <Fact>
+    Public Sub TuckBox_HandsTheBuckleCreasesToTheFolds()
+        Dim design As BA002_Frm_插底糊底 = OpenBoxType(Function(b) b.Button61)
+        design.TongBuckChkBox.Checked = True
+        design.Button1.PerformClick()
+        Dim creases = Folds(), outline = CutOutline()
+        For Each crease In {({3.8, 20.9, 4.5, 20.9}), ({7.2, 20.9, 6.5, 20.9}), ({15.5, 15, 17.5, 15}), ({15.5, 14, 17.5, 14})}
+            Assert.True(HasSegment(creases, crease(0), crease(1), crease(2), crease(3)))
+            Assert.False(HasSegment(outline, crease(0), crease(1), crease(2), crease(3)))
+        Next
+        Assert.Contains(outline.Curve.Nodes, Function(n) Near(n, 4.6, 21.1))
+    End Sub
 End Class
