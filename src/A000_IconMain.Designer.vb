@@ -19,6 +19,7 @@ Partial Class A000_IconMain
     Private Sub InitializeComponent()
         Me.Btn盒型 = New System.Windows.Forms.Button
         Me.Btn外箱 = New System.Windows.Forms.Button
+        Me.Btn書本 = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Btn盒型
@@ -37,11 +38,20 @@ Partial Class A000_IconMain
         Me.Btn外箱.Text = "外箱"
         Me.Btn外箱.UseVisualStyleBackColor = True
         '
+        'Btn書本
+        '
+        Me.Btn書本.Location = New System.Drawing.Point(264, 12)
+        Me.Btn書本.Name = "Btn書本"
+        Me.Btn書本.Size = New System.Drawing.Size(120, 40)
+        Me.Btn書本.Text = "書本"
+        Me.Btn書本.UseVisualStyleBackColor = True
+        '
         'A000_IconMain
         '
-        Me.ClientSize = New System.Drawing.Size(400, 64)
+        Me.ClientSize = New System.Drawing.Size(1020, 64)
         Me.Controls.Add(Me.Btn盒型)
         Me.Controls.Add(Me.Btn外箱)
+        Me.Controls.Add(Me.Btn書本)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.Name = "A000_IconMain"
@@ -51,4 +61,5 @@ Partial Class A000_IconMain
     End Sub
     Friend WithEvents Btn盒型 As System.Windows.Forms.Button
     Friend WithEvents Btn外箱 As System.Windows.Forms.Button
+    Friend WithEvents Btn書本 As System.Windows.Forms.Button
 End Class

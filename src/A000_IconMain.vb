@@ -15,4 +15,8 @@ Public Class A000_IconMain
     Private Sub Btn外箱_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn外箱.Click
         開啟(BA001_外箱)
     End Sub
+
+    Private Sub Btn書本_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn書本.Click
+        開啟(BA001_書本)
+    End Sub
 End Class

@@ -11,40 +11,13 @@ Public Class DrawingTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        DrawStar1.SoftFunction = SubSoftFunction.體驗版
-        For Each f As Form In New ArrayList(Application.OpenForms)
-            f.Dispose()
-        Next
+        CloseAll()
     End Sub
-
-    Private Shared ReadOnly Property Forms As Global.PribeNia.My.MyProject.MyForms
-        Get
-            Return Global.PribeNia.My.MyProject.Forms
-        End Get
-    End Property
 
     ''' <summary>Opens a type from the box-type window and returns the design window it shows.</summary>
     Private Shared Function OpenBoxType(ByVal TypeButton As Func(Of BA000_Box, Button)) As frmBase
         Dim box As BA000_Box = Forms.BA000_Box
-        box.Show()
-        TypeButton(box).PerformClick()
-        box.Button1.PerformClick()
-        Return Application.OpenForms.OfType(Of frmBase)().Single(Function(f) f.Visible)
-    End Function
-
-    Private Shared Function Layer(ByVal Name As String) As Corel.Layer
-        Return Corel.Application.Current.Pages(1).Layers(Name)
-    End Function
-
-    ''' <summary>The layer's shapes, with a group's shapes in place of the group.</summary>
-    Private Shared Function ShapesOn(ByVal Name As String) As List(Of Corel.Shape)
-        Return Layer(Name).Shapes.SelectMany(Function(s) If(s.Kind = "group", s.Shapes, New List(Of Corel.Shape) From {s})).ToList()
-    End Function
-
-    Private Shared Function Box(ByVal s As Corel.Shape) As Double()
-        Dim nodes = s.Curve.Nodes
-        Return {Math.Round(nodes.Min(Function(n) n(0)), 3), Math.Round(nodes.Min(Function(n) n(1)), 3),
-                Math.Round(nodes.Max(Function(n) n(0)), 3), Math.Round(nodes.Max(Function(n) n(1)), 3)}
+        Return OpenDesign(box, TypeButton(box), box.Button1)
     End Function
 
     <Fact>
@@ -59,20 +32,6 @@ Public Class DrawingTests
         Assert.Equal({1.0, 1.0, 19.0, 11.0}, Box(cut))
         Assert.Contains(shapes, Function(s) s.Name = "Dstr_Boxk_Line" AndAlso s.Outline.Color.K = 100)
     End Sub
-
-    ''' <summary>The cut outline: the one shape in the cutting-line colour.</summary>
-    Private Shared Function CutOutline() As Corel.Shape
-        Return ShapesOn(Global.PribeNia.My.Resources.尺寸台紙).Single(Function(s) s.Kind = "curve" AndAlso s.Outline.Color.C = 100 AndAlso s.Outline.Color.Y = 100)
-    End Function
-
-    Private Shared Function Folds() As Corel.Shape
-        Return ShapesOn(Global.PribeNia.My.Resources.尺寸台紙).Single(Function(s) s.Name = "Dstr_Boxk_Line")
-    End Function
-
-    Private Shared Function PageSize() As Double()
-        Dim page = Corel.Application.Current.MasterPage
-        Return {Math.Round(page.Width, 3), Math.Round(page.Height, 3)}
-    End Function
 
     <Fact>
     Public Sub DustpanBoxII_DrawsItsOutlineAndFolds()
@@ -102,15 +61,6 @@ Public Class DrawingTests
         Assert.Empty(Layer(Global.PribeNia.My.Resources.裁切線).Shapes)
         Assert.Equal(2, Layer(Global.PribeNia.My.Resources.尺寸台紙).Shapes.Count)
     End Sub
-    ''' <summary>Whether the shape has a two-node subpath between the two points, either way round.</summary>
-    Private Shared Function HasSegment(ByVal Shape As Corel.Shape, ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double) As Boolean
-        Return Shape.Curve.SubPaths.Any(Function(p) p.Nodes.Count = 2 AndAlso
-            ((Near(p.Nodes(0), x1, y1) AndAlso Near(p.Nodes(1), x2, y2)) OrElse (Near(p.Nodes(0), x2, y2) AndAlso Near(p.Nodes(1), x1, y1))))
-    End Function
-
-    Private Shared Function Near(ByVal Node As Double(), ByVal x As Double, ByVal y As Double) As Boolean
-        Return Math.Abs(Node(0) - x) < 0.001 AndAlso Math.Abs(Node(1) - y) < 0.001
-    End Function
 
     Private Shared Function OpenCarton() As BA023_Frm_外箱
         Dim category As BA001_外箱 = Forms.BA001_外箱
