@@ -20,6 +20,7 @@ Partial Class A000_IconMain
         Me.Btn盒型 = New System.Windows.Forms.Button
         Me.Btn外箱 = New System.Windows.Forms.Button
         Me.Btn書本 = New System.Windows.Forms.Button
+        Me.Btn其他稿件 = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Btn盒型
@@ -46,12 +47,21 @@ Partial Class A000_IconMain
         Me.Btn書本.Text = "書本"
         Me.Btn書本.UseVisualStyleBackColor = True
         '
+        'Btn其他稿件
+        '
+        Me.Btn其他稿件.Location = New System.Drawing.Point(768, 12)
+        Me.Btn其他稿件.Name = "Btn其他稿件"
+        Me.Btn其他稿件.Size = New System.Drawing.Size(120, 40)
+        Me.Btn其他稿件.Text = "其他稿件"
+        Me.Btn其他稿件.UseVisualStyleBackColor = True
+        '
         'A000_IconMain
         '
         Me.ClientSize = New System.Drawing.Size(1020, 64)
         Me.Controls.Add(Me.Btn盒型)
         Me.Controls.Add(Me.Btn外箱)
         Me.Controls.Add(Me.Btn書本)
+        Me.Controls.Add(Me.Btn其他稿件)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.Name = "A000_IconMain"
@@ -62,4 +72,5 @@ Partial Class A000_IconMain
     Friend WithEvents Btn盒型 As System.Windows.Forms.Button
     Friend WithEvents Btn外箱 As System.Windows.Forms.Button
     Friend WithEvents Btn書本 As System.Windows.Forms.Button
+    Friend WithEvents Btn其他稿件 As System.Windows.Forms.Button
 End Class

@@ -19,4 +19,8 @@ Public Class A000_IconMain
     Private Sub Btn書本_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn書本.Click
         開啟(BA001_書本)
     End Sub
+
+    Private Sub Btn其他稿件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn其他稿件.Click
+        開啟(BA001_其他稿件)
+    End Sub
 End Class

@@ -76,6 +76,16 @@ Partial Module mainModule
         DRAW.ActivePage.Layers(My.Resources.裁切線).Activate()
         crv = DRAW.ActiveDocument.CreateCurve
         sX = DRAW.ActiveLayer.CreateLineSegment(X1, Y1, X1, Y1)
+        四角裁切線(X1, Y1, X2, Y2)
+        sX.Curve.CopyAssign(crv)
+        sX.Fill.ApplyNoFill()
+        DRAW.ActivePage.Layers(My.Resources.裁切線).Editable = False
+    End Sub
+
+    ''' <summary>
+    ''' The eight marks of 外角裁切線, into crv.
+    ''' </summary>
+    Public Sub 四角裁切線(ByVal X1 As Single, ByVal Y1 As Single, ByVal X2 As Single, ByVal Y2 As Single)
         DrawLineArta1(X1, Y1, 0)
         DrawLineArta1(X1, Y1, 1)
         DrawLineArta1(X2, Y1, 0)
@@ -84,9 +94,6 @@ Partial Module mainModule
         DrawLineArta1(X1, Y2, 1)
         DrawLineArta1(X2, Y2 + 0.5, 3)
         DrawLineArta1(X2, Y2, 2)
-        sX.Curve.CopyAssign(crv)
-        sX.Fill.ApplyNoFill()
-        DRAW.ActivePage.Layers(My.Resources.裁切線).Editable = False
     End Sub
 
     ''' <summary>

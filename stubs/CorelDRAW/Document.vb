@@ -137,6 +137,24 @@ Namespace CorelDRAW.StandIn
             Return Add("dimension", Point1.X, Point1.Y, Point2.X, Point2.Y)
         End Function
 
+        ''' <summary>
+        ''' An ellipse round (CenterX, CenterY), kept as one closed subpath of four curve segments
+        ''' through its four extreme points.
+        ''' </summary>
+        Public Function CreateEllipse2(ByVal CenterX As Double, ByVal CenterY As Double, ByVal Radius1 As Double, ByVal Radius2 As Double,
+                Optional ByVal StartAngle As Double = 0, Optional ByVal EndAngle As Double = 0, Optional ByVal Pie As Boolean = False) As Shape
+            Dim result As New Shape(Me, "ellipse")
+            Dim path As SubPath = result.Curve.CreateSubPath(CenterX + Radius1, CenterY)
+            path.AppendCurveSegment2(CenterX, CenterY + Radius2, 0, 0, 0, 0)
+            path.AppendCurveSegment2(CenterX - Radius1, CenterY, 0, 0, 0, 0)
+            path.AppendCurveSegment2(CenterX, CenterY - Radius2, 0, 0, 0, 0)
+            path.AppendCurveSegment2(CenterX + Radius1, CenterY, 0, 0, 0, 0)
+            path.Closed = True
+            Shapes.Add(result)
+            result.Report()
+            Return result
+        End Function
+
         Public Function SelectableShapes(ByVal Name As String) As ShapeRange
             Return New ShapeRange(Shapes.FindAll(Function(s) s.Name = Name))
         End Function

@@ -47,6 +47,31 @@ Namespace CorelDRAW.StandIn
         Public Sub New(ByVal Shapes As IEnumerable(Of Shape))
             MyBase.New(Shapes)
         End Sub
+
+        ''' <summary>The bounding box of the shapes' nodes.</summary>
+        Public ReadOnly Property LeftX As Double
+            Get
+                Return Me.SelectMany(Function(s) s.Curve.Nodes).Min(Function(n) n(0))
+            End Get
+        End Property
+
+        Public ReadOnly Property RightX As Double
+            Get
+                Return Me.SelectMany(Function(s) s.Curve.Nodes).Max(Function(n) n(0))
+            End Get
+        End Property
+
+        Public ReadOnly Property BottomY As Double
+            Get
+                Return Me.SelectMany(Function(s) s.Curve.Nodes).Min(Function(n) n(1))
+            End Get
+        End Property
+
+        Public ReadOnly Property TopY As Double
+            Get
+                Return Me.SelectMany(Function(s) s.Curve.Nodes).Max(Function(n) n(1))
+            End Get
+        End Property
     End Class
 
     Public Class Selection

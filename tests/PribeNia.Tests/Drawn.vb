@@ -57,6 +57,27 @@ Friend Module Drawn
         Return Math.Abs(Node(0) - x) < 0.001 AndAlso Math.Abs(Node(1) - y) < 0.001
     End Function
 
+    ''' <summary>
+    ''' Runs Action, answering the message box it shows; returns the box's text, Nothing when none
+    ''' showed. (Mono's message box keeps its text in the field msgbox_text.)
+    ''' </summary>
+    Friend Function MessageShownBy(ByVal Action As Action) As String
+        Dim text As String = Nothing
+        Dim idle As EventHandler = Sub(sender, e)
+                                       Dim box As Form = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                       If box Is Nothing Then Return
+                                       text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
+                                       box.Close()
+                                   End Sub
+        AddHandler Application.Idle, idle
+        Try
+            Action()
+        Finally
+            RemoveHandler Application.Idle, idle
+        End Try
+        Return text
+    End Function
+
     ''' <summary>Closes every window and puts the edition back to the trial.</summary>
     Friend Sub CloseAll()
         DrawStar1.SoftFunction = SubSoftFunction.體驗版
