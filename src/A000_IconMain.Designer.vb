@@ -21,6 +21,7 @@ Partial Class A000_IconMain
         Me.Btn外箱 = New System.Windows.Forms.Button
         Me.Btn書本 = New System.Windows.Forms.Button
         Me.Btn其他稿件 = New System.Windows.Forms.Button
+        Me.Btn信封 = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Btn盒型
@@ -55,6 +56,14 @@ Partial Class A000_IconMain
         Me.Btn其他稿件.Text = "其他稿件"
         Me.Btn其他稿件.UseVisualStyleBackColor = True
         '
+        'Btn信封
+        '
+        Me.Btn信封.Location = New System.Drawing.Point(390, 12)
+        Me.Btn信封.Name = "Btn信封"
+        Me.Btn信封.Size = New System.Drawing.Size(120, 40)
+        Me.Btn信封.Text = "信封"
+        Me.Btn信封.UseVisualStyleBackColor = True
+        '
         'A000_IconMain
         '
         Me.ClientSize = New System.Drawing.Size(1020, 64)
@@ -62,6 +71,7 @@ Partial Class A000_IconMain
         Me.Controls.Add(Me.Btn外箱)
         Me.Controls.Add(Me.Btn書本)
         Me.Controls.Add(Me.Btn其他稿件)
+        Me.Controls.Add(Me.Btn信封)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.Name = "A000_IconMain"
@@ -73,4 +83,5 @@ Partial Class A000_IconMain
     Friend WithEvents Btn外箱 As System.Windows.Forms.Button
     Friend WithEvents Btn書本 As System.Windows.Forms.Button
     Friend WithEvents Btn其他稿件 As System.Windows.Forms.Button
+    Friend WithEvents Btn信封 As System.Windows.Forms.Button
 End Class

@@ -23,4 +23,8 @@ Public Class A000_IconMain
     Private Sub Btn其他稿件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn其他稿件.Click
         開啟(BA001_其他稿件)
     End Sub
+
+    Private Sub Btn信封_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn信封.Click
+        開啟(BA001_信封)
+    End Sub
 End Class
