@@ -22,6 +22,9 @@ Partial Class A000_IconMain
         Me.Btn書本 = New System.Windows.Forms.Button
         Me.Btn其他稿件 = New System.Windows.Forms.Button
         Me.Btn信封 = New System.Windows.Forms.Button
+        Me.Btn手提袋 = New System.Windows.Forms.Button
+        Me.Btn卷宗夾 = New System.Windows.Forms.Button
+        Me.Btn緩衝包材 = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Btn盒型
@@ -64,6 +67,30 @@ Partial Class A000_IconMain
         Me.Btn信封.Text = "信封"
         Me.Btn信封.UseVisualStyleBackColor = True
         '
+        'Btn手提袋
+        '
+        Me.Btn手提袋.Location = New System.Drawing.Point(516, 12)
+        Me.Btn手提袋.Name = "Btn手提袋"
+        Me.Btn手提袋.Size = New System.Drawing.Size(120, 40)
+        Me.Btn手提袋.Text = "手提袋"
+        Me.Btn手提袋.UseVisualStyleBackColor = True
+        '
+        'Btn卷宗夾
+        '
+        Me.Btn卷宗夾.Location = New System.Drawing.Point(642, 12)
+        Me.Btn卷宗夾.Name = "Btn卷宗夾"
+        Me.Btn卷宗夾.Size = New System.Drawing.Size(120, 40)
+        Me.Btn卷宗夾.Text = "卷宗夾"
+        Me.Btn卷宗夾.UseVisualStyleBackColor = True
+        '
+        'Btn緩衝包材
+        '
+        Me.Btn緩衝包材.Location = New System.Drawing.Point(894, 12)
+        Me.Btn緩衝包材.Name = "Btn緩衝包材"
+        Me.Btn緩衝包材.Size = New System.Drawing.Size(120, 40)
+        Me.Btn緩衝包材.Text = "緩衝包材"
+        Me.Btn緩衝包材.UseVisualStyleBackColor = True
+        '
         'A000_IconMain
         '
         Me.ClientSize = New System.Drawing.Size(1020, 64)
@@ -72,6 +99,9 @@ Partial Class A000_IconMain
         Me.Controls.Add(Me.Btn書本)
         Me.Controls.Add(Me.Btn其他稿件)
         Me.Controls.Add(Me.Btn信封)
+        Me.Controls.Add(Me.Btn手提袋)
+        Me.Controls.Add(Me.Btn卷宗夾)
+        Me.Controls.Add(Me.Btn緩衝包材)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.Name = "A000_IconMain"
@@ -84,4 +114,7 @@ Partial Class A000_IconMain
     Friend WithEvents Btn書本 As System.Windows.Forms.Button
     Friend WithEvents Btn其他稿件 As System.Windows.Forms.Button
     Friend WithEvents Btn信封 As System.Windows.Forms.Button
+    Friend WithEvents Btn手提袋 As System.Windows.Forms.Button
+    Friend WithEvents Btn卷宗夾 As System.Windows.Forms.Button
+    Friend WithEvents Btn緩衝包材 As System.Windows.Forms.Button
 End Class

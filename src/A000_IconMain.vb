@@ -27,4 +27,16 @@ Public Class A000_IconMain
     Private Sub Btn信封_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn信封.Click
         開啟(BA001_信封)
     End Sub
+
+    Private Sub Btn手提袋_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn手提袋.Click
+        開啟(BA001_手提袋)
+    End Sub
+
+    Private Sub Btn卷宗夾_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn卷宗夾.Click
+        開啟(BA001_卷宗夾)
+    End Sub
+
+    Private Sub Btn緩衝包材_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn緩衝包材.Click
+        開啟(BA001_緩衝包材1)
+    End Sub
 End Class
