@@ -4,68 +4,13 @@
 ''' </summary>
 Partial Module mainModule
     ''' <summary>
-    ''' Draws the row on the page that SetNewPage made: the cut outline, the folds between the
-    ''' panels (none for a single panel), then the options checked on the design window.
+    ''' Draws the row on the page that SetNewPage made: the cut outline, then, as for any grid of
+    ''' panels, the folds between the panels and the options checked on the design window.
     ''' </summary>
     Public Sub 面板列繪製(ByVal fm As frmBase, ByVal AX() As Single, ByVal AY() As Single, ByVal N As Integer)
         DRAW.ActivePage.Layers(My.Resources.尺寸台紙).Activate()
-        Dim PX(10), PY(10) As Single
-        crv = DRAW.ActiveDocument.CreateCurve
-        sX = DRAW.ActiveLayer.CreateLineSegment(AX(0), AY(0), AX(0), AY(0))
-        PX(1) = AX(0) : PY(1) = AY(0)
-        PX(2) = AX(N) : PY(2) = AY(0)
-        PX(3) = AX(N) : PY(3) = AY(1)
-        PX(4) = AX(0) : PY(4) = AY(1)
-        PX(5) = AX(0) : PY(5) = AY(0)
-        LineGO1(PX, PY, 1, 5, 0)
-        sX.Curve.CopyAssign(crv)
-        sX.Fill.ApplyNoFill()
-        SetOutLineColor(0, sX)
-
-        If N > 1 Then
-            crv = DRAW.ActiveDocument.CreateCurve
-            sX = DRAW.ActiveLayer.CreateLineSegment(AX(0), AY(0), AX(0), AY(0))
-            For i As Integer = 1 To N - 1
-                PX(1) = AX(i) : PY(1) = AY(0)
-                PX(2) = AX(i) : PY(2) = AY(1)
-                LineGO1(PX, PY, 1, 2, 1)
-            Next
-            sX.Curve.CopyAssign(crv)
-            sX.Fill.ApplyNoFill()
-            sX.Name = "Dstr_Boxk_Line"
-            SetOutLineColor(1, sX)
-        End If
-
-        If fm.Chk_Buld_A.Checked = True Then
-            ' One filled panel each, 0.5 past the outline.
-            DRAW.ActivePage.Layers(My.Resources.製稿圖層).Activate()
-            For i As Integer = 0 To N - 1
-                PX(1) = AX(i) : PY(1) = AY(0) - 0.5
-                PX(2) = AX(i + 1) : PY(2) = PY(1)
-                PX(3) = PX(2) : PY(3) = AY(1) + 0.5
-                PX(4) = PX(1) : PY(4) = PY(3)
-                If i = 0 Then PX(1) -= 0.5 : PX(4) -= 0.5
-                If i = N - 1 Then PX(2) += 0.5 : PX(3) += 0.5
-                PX(5) = PX(1) : PY(5) = PY(1)
-                LineGOB(PX, PY, 1, 5, 0, 10 * (i Mod 2 + 1), 0, 0)
-            Next
-        End If
-        If fm.Chk_GuideLine_A.Checked = True Then
-            For i As Integer = 0 To N
-                GuideLine(AX(i), 1)
-            Next
-            GuideLine(AY(0), 0)
-            GuideLine(AY(1), 0)
-        End If
-        If fm.Chk_CutLine_A.Checked = True Then 外角裁切線(AX(0), AY(0), AX(N), AY(1))
-        If fm.Chk_Dimension_A.Checked = True Then
-            DRAW.ActivePage.Layers(My.Resources.尺寸標示).Activate()
-            For i As Integer = 0 To N - 1
-                SizelineW1(AX(i), AY(1), AX(i + 1), (AY(1) + 1) / 2 + 1, 0)
-            Next
-            SizelineH1(AY(0), AX(N), AY(1), (AX(N) + 1) / 2 + 2, 0, 0)
-            尺寸標示收起()
-        End If
+        刀線多邊形({AX(0), AX(N), AX(N), AX(0), AX(0)}, {AY(0), AY(0), AY(1), AY(1), AY(0)})
+        面板格繪製(fm, AX, AY, Nothing)
     End Sub
 
     ''' <summary>

@@ -7,7 +7,7 @@ Partial Module mainModule
     ''' <summary>
     ''' Draws, after the window's cut outline on the 尺寸台紙 layer, the folds: each grid edge
     ''' between two cells of the plan, and one the full height of the plan at each of FX; then the
-    ''' options checked on the design window, as 面板列繪製 does for a row.
+    ''' options checked on the design window.
     ''' </summary>
     Public Sub 面板格繪製(ByVal fm As frmBase, ByVal AX() As Single, ByVal AY() As Single, ByVal Cell(,) As Boolean, Optional ByVal FX() As Single = Nothing)
         Dim NX As Integer = UBound(AX), NY As Integer = UBound(AY)
@@ -21,21 +21,24 @@ Partial Module mainModule
             Next
         End If
 
-        crv = DRAW.ActiveDocument.CreateCurve
-        sX = DRAW.ActiveLayer.CreateLineSegment(AX(0), AY(0), AX(0), AY(0))
-        格線摺線(AX, AY, Cell, False)
-        格線摺線(AY, AX, Cell, True)
-        If FX IsNot Nothing Then
-            For Each X As Single In FX
-                PX(1) = X : PY(1) = AY(0)
-                PX(2) = X : PY(2) = AY(NY)
-                LineGO1(PX, PY, 1, 2, 1)
-            Next
+        ' A single panel has no folds.
+        If NX * NY > 1 OrElse FX IsNot Nothing Then
+            crv = DRAW.ActiveDocument.CreateCurve
+            sX = DRAW.ActiveLayer.CreateLineSegment(AX(0), AY(0), AX(0), AY(0))
+            格線摺線(AX, AY, Cell, False)
+            格線摺線(AY, AX, Cell, True)
+            If FX IsNot Nothing Then
+                For Each X As Single In FX
+                    PX(1) = X : PY(1) = AY(0)
+                    PX(2) = X : PY(2) = AY(NY)
+                    LineGO1(PX, PY, 1, 2, 1)
+                Next
+            End If
+            sX.Curve.CopyAssign(crv)
+            sX.Fill.ApplyNoFill()
+            sX.Name = "Dstr_Boxk_Line"
+            SetOutLineColor(1, sX)
         End If
-        sX.Curve.CopyAssign(crv)
-        sX.Fill.ApplyNoFill()
-        sX.Name = "Dstr_Boxk_Line"
-        SetOutLineColor(1, sX)
 
         If fm.Chk_Buld_A.Checked = True Then
             ' One filled panel a cell, 0.5 past the outline where no cell of the plan adjoins it.
