@@ -26,7 +26,7 @@ Module Module1
         On Error GoTo NoDraw
         DRAW = CreateObject(DrawStar1.CorelVer)
         Return True
-NoDraw: MsgBox("啟動 DRAW  失敗,請先確認您的系統有安裝這個版本的DRAW, 或者,您可以嘗試先啟動DRAW 再執行DrawStar " & Chr(13) & Chr(10), , )
+NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本的DRAW, 或者,您可以嘗試先啟動DRAW 再執行本程式")
         Return False
     End Function
     ''' <summary>

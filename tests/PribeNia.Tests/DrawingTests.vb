@@ -149,4 +149,18 @@ Public Class DrawingTests
         Next
         Assert.Contains(outline.Curve.Nodes, Function(n) Near(n, 4.6, 21.1))
     End Sub
+    ''' <summary>Without the drawing application the window says so and draws nothing.</summary>
+    <Fact>
+    Public Sub DesignWindow_DrawsNothingWhenTheDrawingApplicationWillNotStart()
+        Dim design As BA027_Frm_畚箕盒 = OpenBoxType(Function(b) b.Button64)
+        Dim documents As Integer = Corel.Application.Documents.Count
+        DrawStar1.CorelVer = "CorelDRAW.Application.99"
+        Try
+            Assert.Contains("DRAW", MessageShownBy(Sub() design.Button1.PerformClick()))
+        Finally
+            DrawStar1.CorelVer = "CorelDRAW.Application.12"
+        End Try
+        Assert.Equal(documents, Corel.Application.Documents.Count)
+        Assert.Equal(FormWindowState.Normal, design.WindowState)
+    End Sub
 End Class
