@@ -4,15 +4,7 @@ Imports Corel = CorelDRAW.StandIn
 ''' The bag, folder and liner windows: 手提袋, 卷宗夾標準型 and 摺邊型, and 隔板襯底.
 ''' </summary>
 Public Class BagFolderTests
-    Implements IDisposable
-
-    Public Sub New()
-        DrawStar1.SoftFunction = SubSoftFunction.一般版
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
+    Inherits PaidEditionTest
 
     Private Shared Function HasNode(ByVal Shape As Corel.Shape, ByVal x As Double, ByVal y As Double) As Boolean
         Return Shape.Curve.Nodes.Any(Function(n) Near(n, x, y))

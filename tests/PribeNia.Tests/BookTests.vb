@@ -4,19 +4,7 @@ Imports Corel = CorelDRAW.StandIn
 ''' The book window's types: the cover and the jacket, each a row of panels.
 ''' </summary>
 Public Class BookTests
-    Implements IDisposable
-
-    Public Sub New()
-        DrawStar1.SoftFunction = SubSoftFunction.一般版
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
-
-    Private Shared Function FoldXs() As Double()
-        Return Folds().Curve.SubPaths.Select(Function(p) Math.Round(p.Nodes(0)(0), 3)).ToArray()
-    End Function
+    Inherits PaidEditionTest
 
     <Fact>
     Public Sub Cover_DrawsBackSpineAndFront()

@@ -4,15 +4,7 @@ Imports Corel = CorelDRAW.StandIn
 ''' The design windows, opened as a user opens them, draw into the CorelDRAW stand-in.
 ''' </summary>
 Public Class DrawingTests
-    Implements IDisposable
-
-    Public Sub New()
-        DrawStar1.SoftFunction = SubSoftFunction.一般版
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
+    Inherits PaidEditionTest
 
     ''' <summary>Opens a type from the box-type window and returns the design window it shows.</summary>
     Private Shared Function OpenBoxType(ByVal TypeButton As Func(Of BA000_Box, Button)) As frmBase

@@ -42,6 +42,11 @@ Friend Module Drawn
         Return ShapesOn(Global.PribeNia.My.Resources.尺寸台紙).Single(Function(s) s.Name = "Dstr_Boxk_Line")
     End Function
 
+    ''' <summary>The x of each fold, in the order drawn.</summary>
+    Friend Function FoldXs() As Double()
+        Return Folds().Curve.SubPaths.Select(Function(p) Math.Round(p.Nodes(0)(0), 3)).ToArray()
+    End Function
+
     Friend Function PageSize() As Double()
         Dim page = Corel.Application.Current.MasterPage
         Return {Math.Round(page.Width, 3), Math.Round(page.Height, 3)}
@@ -86,3 +91,18 @@ Friend Module Drawn
         Next
     End Sub
 End Module
+
+''' <summary>
+''' Tests that start behind the edition check with a paid edition set, and close every window after.
+''' </summary>
+Public MustInherit Class PaidEditionTest
+    Implements IDisposable
+
+    Protected Sub New()
+        DrawStar1.SoftFunction = SubSoftFunction.一般版
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseAll()
+    End Sub
+End Class

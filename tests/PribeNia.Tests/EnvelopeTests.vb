@@ -4,15 +4,7 @@ Imports Corel = CorelDRAW.StandIn
 ''' The envelope window's types: a W x H body with its flaps round it.
 ''' </summary>
 Public Class EnvelopeTests
-    Implements IDisposable
-
-    Public Sub New()
-        DrawStar1.SoftFunction = SubSoftFunction.一般版
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
+    Inherits PaidEditionTest
 
     ''' <summary>The folds are the edges of the body (x1, y1)-(x2, y2); the left edge only with WithLeft.</summary>
     Private Shared Sub AssertBodyFolds(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double, ByVal WithLeft As Boolean)

@@ -4,21 +4,9 @@ Imports Corel = CorelDRAW.StandIn
 ''' The other-work window's types: leaflet, disc label, CD inlay, object cut marks and table.
 ''' </summary>
 Public Class OtherWorkTests
-    Implements IDisposable
+    Inherits PaidEditionTest
 
     Private ReadOnly Other As BA001_其他稿件 = Forms.BA001_其他稿件
-
-    Public Sub New()
-        DrawStar1.SoftFunction = SubSoftFunction.一般版
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
-
-    Private Shared Function FoldXs() As Double()
-        Return Folds().Curve.SubPaths.Select(Function(p) Math.Round(p.Nodes(0)(0), 3)).ToArray()
-    End Function
 
     <Fact>
     Public Sub Leaflet_FoldsBetweenItsPanels()

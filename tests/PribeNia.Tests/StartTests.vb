@@ -12,11 +12,8 @@ Public Class StartTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        DrawStar1.SoftFunction = SubSoftFunction.體驗版
         DeleteSettings()
-        For Each f As Form In New ArrayList(Application.OpenForms)
-            f.Dispose()
-        Next
+        CloseAll()
     End Sub
 
     Private Shared Sub DeleteSettings()
