@@ -279,9 +279,6 @@ Public Class BA001_書本
 
     Public Sub 執行()
         盒型item()  '改成獨立函數,好讓外部呼叫
-        ' This form is hidden even when 盒型item opened nothing, because this Hide runs in every
-        ' case.
-        Me.Hide()
     End Sub
     ''' <summary>
     ''' Opens the design window chosen by SoftTitle, which Button60 or Button61 sets from the same

@@ -319,9 +319,6 @@ Public Class BA001_信封
 
     Public Sub 執行()
         盒型item()  '呼叫 2010-08-28
-        ' This hide runs even when 盒型item exited without opening a form, so Button1 hides this
-        ' screen in every case.
-        Me.Hide() '2010-08-27
     End Sub
 
     Public Sub 盒型item()

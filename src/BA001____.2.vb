@@ -359,14 +359,10 @@ Public Class BA001_手提袋
 
     Private Sub StarUp_frm_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
     End Sub
-    ''' <summary>
-    ''' Hides this window after 盒型item whether or not a design screen was opened.
-    ''' </summary>
     Public Sub 執行()
 
         '盒型item()「底下」
         盒型item()
-        Me.Hide()
     End Sub
     ''' <summary>
     ''' Only the 手提袋 title opens a screen; any other title returns without hiding.

@@ -251,12 +251,8 @@ Public Class BA001_卷宗夾
 
     Private Sub StarUp_frm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
     End Sub
-    ''' <summary>
-    ''' The drawing form is shown before this form is hidden.
-    ''' </summary>
     Sub 執行()
         盒型item()
-        Me.Hide()
     End Sub
 
 

@@ -280,12 +280,8 @@ Public Class BA001_其他稿件
     Private Sub StarUp_frm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
     End Sub
 
-    ''' <summary>
-    ''' This form is hidden even when 盒型item returns early for an unknown SoftTitle.
-    ''' </summary>
     Public Sub 執行()
         盒型item()
-        Me.Hide()
     End Sub
 
     ''' <summary>

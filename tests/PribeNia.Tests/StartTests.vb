@@ -80,4 +80,19 @@ Public Class StartTests
         Assert.True(carton.Visible)
         Assert.False(design.Visible)
     End Sub
+
+    <Fact>
+    Public Sub CategoryWindow_StaysShownWhenOpenIsClickedBeforeAType()
+        DrawStar1.SoftFunction = SubSoftFunction.一般版
+        DrawStar1.SoftTitle = ""
+        For Each category As Form In {New BA001_書本, New BA001_信封, New BA001_卷宗夾, New BA001_其他稿件}
+            category.Show()
+            Dim open As Button = category.Controls.Find("Button1", True).Single()
+            open.PerformClick()
+            Assert.True(category.Visible, category.Name)
+            CType(category.Controls.Find("Button60", True).Single(), Button).PerformClick()
+            open.PerformClick()
+            Assert.False(category.Visible, category.Name)
+        Next
+    End Sub
 End Class
