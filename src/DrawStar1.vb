@@ -227,9 +227,6 @@ Module DrawStar1
         Dim ff1, ff2, corner, r, rr1, k As Single
         Dim RS1, RS2, RS3, RS4, RS5, RS6, RS7, RS8 As Short
         Dim YearSize As Single
-        ' This local hides the module-level SH2 that FourSmallEar sets. Nothing here assigns it,
-        ' so every SH2 term below is 0.
-        Dim SH2 As Single
 
 
         YearSize = SH
@@ -360,7 +357,6 @@ Module DrawStar1
                 Call LineGO1(px, py, 3, 4, 0)
 
             Case dsRightUp
-                MsgBox("aDFAF")
                 w5 = w1 - (YearSize - SH2 - Dezx)
                 w6 = w2 - Dezx
 
@@ -413,6 +409,13 @@ Module DrawStar1
                 w4 = w2 - SW - UpCover + (SH2 * 2)
                 w7 = w1 - (YearSize - SH2 - Dezx)
                 w8 = w2 - SW - UpCover + Dezx + (SH2 * 2)
+
+                px(6) = w3
+                py(6) = w4
+                px(7) = w7
+                py(7) = w8
+
+                Call LineGO(px, py, 6, 7, 0)
         End Select
         RightEar = rr(6)
 
@@ -561,7 +564,7 @@ Module DrawStar1
         Dim ServerFilename, Udisksfilename As String
         '檢查外掛檔,如果有缺檔 則copy外掛檔
         ServerFilename = 更新程序.CheckPath(System.Windows.Forms.Application.StartupPath) & Filename
-        Udisksfilename = System.Windows.Forms.Application.StartupPath & Filename
+        Udisksfilename = System.Windows.Forms.Application.StartupPath & "\" & Filename
         Dim f1, f2, f3, f4, f5, f6, f7, f8 As Double
         ' Dir returns an empty string when the file is absent. If the file is missing in both
         ' places, the download dialog opens and the function returns False at once. If it is
@@ -581,11 +584,11 @@ Module DrawStar1
                 更新程序.版本資訊(ServerFilename, f5, f6, f7, f8)
                 If Val(f1) > Val(f5) Then
                     FileCopy(Udisksfilename, ServerFilename)
-                ElseIf Val(f2) > Val(f6) Then
+                ElseIf Val(f1) = Val(f5) And Val(f2) > Val(f6) Then
                     FileCopy(Udisksfilename, ServerFilename)
-                ElseIf Val(f3) > Val(f7) Then
+                ElseIf Val(f1) = Val(f5) And Val(f2) = Val(f6) And Val(f3) > Val(f7) Then
                     FileCopy(Udisksfilename, ServerFilename)
-                ElseIf Val(f4) > Val(f8) Then
+                ElseIf Val(f1) = Val(f5) And Val(f2) = Val(f6) And Val(f3) = Val(f7) And Val(f4) > Val(f8) Then
                     FileCopy(Udisksfilename, ServerFilename)
                 End If
             End If
@@ -612,13 +615,13 @@ Module DrawStar1
         If Val(f1) > Val(f5) Then
             Call 呼叫下載程式(Filename)
             Result = False
-        ElseIf Val(f2) > Val(f6) Then
+        ElseIf Val(f1) = Val(f5) And Val(f2) > Val(f6) Then
             Call 呼叫下載程式(Filename)
             Result = False
-        ElseIf Val(f3) > Val(f7) Then
+        ElseIf Val(f1) = Val(f5) And Val(f2) = Val(f6) And Val(f3) > Val(f7) Then
             Call 呼叫下載程式(Filename)
             Result = False
-        ElseIf Val(f4) > Val(f8) Then
+        ElseIf Val(f1) = Val(f5) And Val(f2) = Val(f6) And Val(f3) = Val(f7) And Val(f4) > Val(f8) Then
             Call 呼叫下載程式(Filename)
             Result = False
         End If

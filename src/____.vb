@@ -35,12 +35,12 @@ Module 更新程序
         Return (x And 65535)
     End Function
     Public Function HIWORD(ByVal x As Long) As Integer
-        Return (x \ 65535)
+        Return (x \ 65536)
     End Function
 #Region " Microsoft API "
 
-    Public Declare Function apiGetFileVersionInfo Lib "version.dll" Alias "GetFileVersionInfoA" (ByVal lptstrFilename As String, ByVal dwHandle As Long, ByVal dwLen As Long, ByVal lpData As String) As Long
-    Public Declare Function apiGetFileVersionInfoSize Lib "version.dll" Alias "GetFileVersionInfoSizeA" (ByVal lptstrFilename As String, ByVal lpdwHandle As Long) As Long
+    Public Declare Function apiGetFileVersionInfo Lib "version.dll" Alias "GetFileVersionInfoA" (ByVal lptstrFilename As String, ByVal dwHandle As Integer, ByVal dwLen As Integer, ByVal lpData() As Byte) As Integer
+    Public Declare Function apiGetFileVersionInfoSize Lib "version.dll" Alias "GetFileVersionInfoSizeA" (ByVal lptstrFilename As String, ByVal lpdwHandle As Integer) As Integer
     Public Declare Sub CopyMemory Lib "kernel32" Alias "RtlMoveMemory" (ByVal hpvDest As FileInfo, ByVal hpvSource As String, ByVal cbCopy As Long)
 
     Public Const GMEM_MOVEABLE As Long = &H2
@@ -112,17 +112,17 @@ Module 更新程序
             If Dir$(MyNewFileName) <> "" Then
                 Call 版本資訊(MyNewFileName, VerA, VerB, VerC, VerD)
                 Call 版本資訊(MyCurrentFileName, nVerA, nVerB, nVerC, nVerD)
-                ' Each part is checked only when the part before it is not greater, so a larger A,
-                ' B, C or D in the first file is enough to return True.
+                ' Each part is checked only when the parts before it are equal, so the first part
+                ' that differs decides.
                 If VerA > nVerA Then
                     nChk = True
-                Else
+                ElseIf VerA = nVerA Then
                     If VerB > nVerB Then
                         nChk = True
-                    Else
+                    ElseIf VerB = nVerB Then
                         If VerC > nVerC Then
                             nChk = True
-                        Else
+                        ElseIf VerC = nVerC Then
                             If VerD > nVerD Then nChk = True
                         End If
                     End If
@@ -152,7 +152,7 @@ Module 更新程序
             Exit Function
         End If
 
-        rc = apiGetFileVersionInfo(FileName, &H0, 1024, Buff(1024))
+        rc = apiGetFileVersionInfo(FileName, &H0, 1024, Buff)
 
         A = Val(Str(HIWORD(VSInfo.dwFileVersionMS)))
         B = Val(Str(LOWORD(VSInfo.dwFileVersionMS)))
@@ -191,7 +191,8 @@ Module 更新程序
             C = 0
             D = 0
         Else
-            myVersion = Split(myFileVersion.FileVersion.ToString, ".", -1, CompareMethod.Text)
+            myVersion = Split(Replace(myFileVersion.FileVersion.ToString, ",", "."), ".", -1, CompareMethod.Text)
+            ReDim Preserve myVersion(3)
             A = Val(myVersion(0))
             B = Val(myVersion(1))
             C = Val(myVersion(2))
