@@ -303,7 +303,7 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
                 Kline_X1(6) = Kline_X1(5)
                 Kline_Y1(6) = Kline_Y1(2)
                 Kline_X1(7) = Kline_X1(1) + BoxWidthSize
-                If Dh = DstRight Then
+                If Dh <> 2 Then
                     Kline_Y1(7) = Kline_Y1(1)
                 ElseIf Dh = 2 Then
                     Kline_Y1(7) = Kline_Y1(1) - A_SizeMM
@@ -340,7 +340,7 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         LineGO1(Kline_X, Kline_Y, 0, 1, 0)
         Obj_Up(2) = mainModule.TongueBuckle(Kline_X(1), Kline_Y(1) - TH, TL, tw, TR, UpDown)
         LineGO1(Kline_X, Kline_Y, 2, 3, 0)
-        TonugLine = Obj_Up(4)
+        TonugLine = Obj_Up(2)
     End Function
 
     ''' <summary>
@@ -547,9 +547,9 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
             ArcXA = EarY + InsSW - PaperDepth
             Earc = y
         Else      '左挿
+            EarY = Kline_X(0) + InsSL
             ArcXA = EarY + InsSW - PaperDepth
             Earc = y
-            EarY = Kline_X(0) + InsSL
         End If
         Kline_X(14) = EarY
         Kline_Y(14) = Kline_Y(0)
@@ -1456,7 +1456,7 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
                 Kline_X1(6) = Kline_X1(5)
                 Kline_Y1(6) = Kline_Y1(2)
                 Kline_X1(7) = Kline_X1(1) + BoxWidthSize
-                If Dh = DstRight Then
+                If Dh <> 2 Then
                     Kline_Y1(7) = Kline_Y1(1)
                 ElseIf Dh = 2 Then
                     Kline_Y1(7) = Kline_Y1(1) - A_SizeMM
@@ -1642,12 +1642,14 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
                 Kline_X1(6) = Kline_X1(5)
                 Kline_Y1(6) = Kline_Y1(4)
                 Kline_X1(7) = Kline_X1(1) + BoxWidthSize
-                If Dh = DstRight Then
+                If Dh <> 2 Then
                     Kline_Y1(7) = Kline_Y1(1)
                 ElseIf Dh = 2 Then
                     Kline_Y1(7) = Kline_Y1(1) - A_SizeMM
                 End If
         End Select
+        ' LR 5 and 6 are the straight ears of BoxEarNew1, seven points with no shoulder curve.
+        If LR >= 5 Then LineGO1(Kline_X1, Kline_Y1, 1, 7, 0) : Exit Sub
         LineGO1(Kline_X1, Kline_Y1, 1, 5, 0)
         With crv.CreateSubPath(Kline_X1(5), Kline_Y1(5))
 

@@ -652,7 +652,7 @@ Public Class BA022_Frm_方形中摺盒
 
         '裁切線
         '1
-        Call DrawLineArta1(AX(1), AY(1) + 2.5, 3)
+        Call DrawLineArta1(AX(1), AY(1) + 0.5, 3)
         Call DrawLineArta1(AX(10), AY(10) + 0.5, 3)
         Call DrawLineArta1(AX(12), AY(12) + 0.5, 3)
         Call DrawLineArta1(AX(21), AY(21) + 0.5, 3)

@@ -129,7 +129,7 @@ Partial Module mainModule
                 With crv.CreateSubPath(PX(2), PY(2))
                     .AppendCurveSegment2(PX(2) + TR + BR, PY(2) + TR, PX(2), PY(2), PX(2) + BR, PY(2) + TR)
                 End With
-                LineGO1(PX, PY, 3, 6, 0) : LineGO1(PX, PY, 3, 4, 0)
+                LineGO1(PX, PY, 3, 4, 0)
                 LineGO1(PX, PY, 5, 6, 0)
                 With crv.CreateSubPath(PX(6), PY(6))
                     .AppendCurveSegment2(PX(6) + TR + BR, PY(6) - TR, PX(6), PY(6), PX(6) + TR, PY(6))

@@ -262,7 +262,7 @@ Partial Module mainModule
         Dim r As Object
         l = DRAW.CreateSnapPoint(x, y)
         '定义右侧标注对象
-        r = DRAW.CreateSnapPoint(one, two)
+        r = DRAW.CreateSnapPoint(x + one, two)
         '插入标注对象
         Dim W As Object
         W = DRAW.ActiveLayer.CreateLinearDimension(DRAW.cdrLinearDimensionType.cdrDimensionHorizontal, l, r, True, x, y, DRAW.cdrDimensionStyle.cdrDimensionStyleDecimal, Units:=DRAW.cdrDimensionLinearUnits.cdrDimensionUnitCentimeters)

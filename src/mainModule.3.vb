@@ -7,7 +7,6 @@ Partial Module mainModule
 
     '标注水平尺寸
     Public Sub SizelineH(ByVal y As Double, ByVal x As Double, ByVal w As Single, ByVal lineheight As Single, Optional ByVal RL As Integer = 0)
-        ' Any failure while creating the dimension is ignored, and nothing is reported.
         Try
             Dim x1 As Double = x
             Dim x2 As Double = w
@@ -23,6 +22,7 @@ Partial Module mainModule
             End If
             Dim l As Object = DRAW.ActiveLayer.CreateLinearDimension(DRAW.cdrLinearDimensionType.cdrDimensionVertical, mp1, mp2, True, TxtX, , DRAW.cdrDimensionStyle.cdrDimensionStyleDecimal, Units:=DRAW.cdrDimensionLinearUnits.cdrDimensionUnitCentimeters, Placement:=DRAW.cdrDimensionPlacement.cdrDimensionWithinLine, OutlineWidth:=-1, OutlineColor:=DRAW.CreateCMYKColor(100, 0, 100, 0), Arrows:=DRAW.ArrowHeads(1), TextFont:="Arial", TextSize:=12)
         Catch ex As System.Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub

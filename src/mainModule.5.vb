@@ -309,8 +309,8 @@ Partial Module mainModule
         Kline_Y(4) = TempY(9)
 
         ' Cut-outs sit 1.8 either side of the fold at TempY(3), with opposite orientation.
-        OBJECTS(4) = Butterfly(TempX(11) + (SW / 2), TempY(11) - 1.8, 3, 1, 0)
-        OBJECTS(5) = Butterfly(TempX(11) + (SW / 2), TempY(11) + 1.8, 3, 1, 1)
+        OBJECTS(4) = Butterfly(TempX(1) + (SW / 2), TempY(11) - 1.8, 3, 1, 0)
+        OBJECTS(5) = Butterfly(TempX(1) + (SW / 2), TempY(11) + 1.8, 3, 1, 1)
     End Sub
     '燕尾狀功能;
     Public Function Butterfly(ByVal X As Single, ByVal Y As Single, ByVal W As Single, ByVal H As Single, ByVal UporDown As Integer)

@@ -183,7 +183,6 @@ Module 零件
         Dim Lx, ly As Short
         Dim i, cx, rx, ry, mx, rys, rxs, ryb, ryc, rxe, rye As Single
         i = Math.Abs(Math.Tan(90) * (RadiusLong / 2))
-        MsgBox(i, MsgBoxStyle.Question, RadiusLong / 2)
 
         ' In a one-line If, every statement after Else on the line belongs to the Else part. So
         ' Direction 0 sets only mx and ry and leaves cx and rys at 0, and any other Direction also
@@ -210,6 +209,8 @@ Module 零件
                 rxs = Rad_X1 - RadiusLong : ryb = Rad_Y1 - RadiusLong
                 rx = rxs + (RadiusLong - i) : ryc = ryb
         End Select
+        ' Outside case 0 the end control point sits on the end point, as in 標準圓弧.
+        If RL <> 0 Then rxe = rxs : rye = ryb
         With crv.CreateSubPath(Rad_X1, Rad_Y1)
             .AppendCurveSegment2(rxs, ryb, rx, ryc, rxe, rye)
         End With
@@ -516,6 +517,7 @@ Module 零件
                 Iy(9) = Iy(2)
                 Ix(10) = Ix(1) - BoxWidthSize
                 If Dh = 1 Then Iy(10) = Iy(9) Else Iy(10) = Iy(1)
+                Ix(11) = Ix(10) : Iy(11) = Iy(10)
                 BHd = Ix(6) + BHc
                 BHe = Iy(5)
             Case 3
@@ -539,6 +541,7 @@ Module 零件
                 Iy(9) = Iy(2)
                 Ix(10) = Ix(1) - BoxWidthSize
                 Iy(10) = y
+                Ix(11) = Ix(10) : Iy(11) = Iy(10)
                 BHd = Ix(5) - BHc
                 BHe = Iy(6)
             Case 5
@@ -570,14 +573,16 @@ Module 零件
                 Ix(6) = Ix(5)
                 Iy(6) = Iy(4)
                 Ix(7) = Ix(1) + BoxWidthSize
-                If Dh = 0 Then
+                If Dh <> 2 Then
                     Iy(7) = Iy(1)
                 ElseIf Dh = 2 Then
                     Iy(7) = Iy(1) - KL_x
                 End If
         End Select
-        ' Points 1 to 5 are lines, 5 to 6 is a curve pulled toward (BHd, BHe), and lines then run
-        ' on from point 6. Kline 1 and 2 take points 2 and 9.
+        ' LR 5 and 6 are straight ears of seven points. Otherwise points 1 to 5 are lines, 5 to 6
+        ' is a curve pulled toward (BHd, BHe), and lines then run on from point 6. Kline 1 and 2
+        ' take points 2 and 9.
+        If LR >= 5 Then LineGO1(Ix, Iy, 1, 7, 0) : Exit Sub
         LineGO1(Ix, Iy, 1, 5, 0)
         With crv.CreateSubPath(Ix(5), Iy(5))
             .AppendCurveSegment2(Ix(6), Iy(6), BHd, BHe, Ix(6), Iy(6))
@@ -608,10 +613,10 @@ Module 零件
         BHc = (BHa / (BH - BHa)) * (BHb * 2)
         Select Case LR
             Case 0
-                Ix(1) = x
-                If Dh = 1 Then Iy(1) = y - KL_x Else Iy(1) = y
-                Ix(2) = x + B_Size
-                Iy(2) = y - KL_x
+                Ix(1) = y
+                If Dh = 1 Then Iy(1) = x - KL_x Else Iy(1) = x
+                Ix(2) = y + B_Size
+                Iy(2) = x - KL_x
                 Ix(3) = Ix(2)
                 Iy(3) = Iy(2) + BW
                 Ix(4) = Ix(3) + BHb
@@ -629,7 +634,7 @@ Module 零件
                 Ix(10) = Ix(9)
                 Iy(10) = Iy(2)
                 Ix(11) = Ix(1) + BoxWidthSize
-                Iy(11) = y
+                Iy(11) = x
                 BHd = Ix(5) + BHc
                 BHe = Iy(6)
             Case 1
@@ -708,9 +713,9 @@ Module 零件
                 BHd = Ix(5) - BHc
                 BHe = Iy(6)
             Case 5
-                Ix(1) = x
-                Iy(1) = y
-                Ix(2) = x - A_Size
+                Ix(1) = y
+                Iy(1) = x
+                Ix(2) = y - A_Size
                 Iy(2) = Iy(1) + KL_x
                 Ix(3) = Ix(2)
                 Iy(3) = Iy(2) - BH
@@ -723,9 +728,9 @@ Module 零件
                 Ix(7) = Ix(1) - BoxWidthSize
                 Iy(7) = Iy(2)
             Case 6
-                Ix(1) = x
-                Iy(1) = y
-                Ix(2) = x + B_Size
+                Ix(1) = y
+                Iy(1) = x
+                Ix(2) = y + B_Size
                 Iy(2) = Iy(1) - KL_x
                 Ix(3) = Ix(2)
                 Iy(3) = Iy(2) + BH * 0.2
@@ -736,16 +741,17 @@ Module 零件
                 Ix(6) = Ix(5)
                 Iy(6) = Iy(4)
                 Ix(7) = Ix(1) + BoxWidthSize
-                If Dh = 0 Then Iy(7) = Iy(1) Else If Dh = 2 Then Iy(7) = Iy(1) - KL_x
+                If Dh = 2 Then Iy(7) = Iy(1) - KL_x Else Iy(7) = Iy(1)
         End Select
-        ' Iy is passed as the x array and Ix as the y array. Cases 1 to 3 fill Ix from y and Iy
-        ' from x, so their first point is drawn at (x, y).
+        ' Iy is passed as the x array and Ix as the y array. Every case fills Ix from y and Iy from
+        ' x, so its first point is drawn at (x, y). LR 5 and 6 are straight ears of seven points.
+        If LR >= 5 Then LineGO1(Iy, Ix, 1, 7, 0) : Exit Sub
         LineGO1(Iy, Ix, 1, 5, 0)
         With crv.CreateSubPath(Iy(5), Ix(5))
             .AppendCurveSegment2(Iy(6), Ix(6), BHe, BHd, Iy(6), Ix(6))
         End With
         LineGO1(Iy, Ix, 6, 11, 0)
-        DrawStar1.Kline_X(1) = Iy(2) : DrawStar1.Kline_Y(1) = Iy(2)
+        DrawStar1.Kline_X(1) = Iy(2) : DrawStar1.Kline_Y(1) = Ix(2)
         DrawStar1.Kline_X(2) = Ix(9) : DrawStar1.Kline_Y(2) = Iy(9)
     End Sub
     Sub BoxEarNew5(ByVal y As Single, ByVal x As Single, ByVal EarSize1 As Single, ByVal BoxWidthSize As Single,
@@ -890,10 +896,12 @@ Module 零件
                 Ix(6) = Ix(5)
                 Iy(6) = Iy(4)
                 Ix(7) = Ix(1) + BoxWidthSize
-                If Dh = 0 Then Iy(7) = Iy(1) Else If Dh = 2 Then Iy(7) = Iy(1) - KL_x
+                If Dh = 2 Then Iy(7) = Iy(1) - KL_x Else Iy(7) = Iy(1)
         End Select
         ' With y declared first and the arrays exchanged in the draw calls, the first argument
-        ' ends up as the drawn x and the second as the drawn y.
+        ' ends up as the drawn x and the second as the drawn y. LR 5 and 6 are straight ears of
+        ' seven points.
+        If LR >= 5 Then LineGO1(Iy, Ix, 1, 7, 0) : Exit Sub
         LineGO1(Iy, Ix, 1, 5, 0)
         With crv.CreateSubPath(Iy(5), Ix(5))
             .AppendCurveSegment2(Iy(6), Ix(6), BHe, BHd, Iy(6), Ix(6))
