@@ -305,7 +305,7 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
                 Kline_X1(7) = Kline_X1(1) + BoxWidthSize
                 If Dh <> 2 Then
                     Kline_Y1(7) = Kline_Y1(1)
-                ElseIf Dh = 2 Then
+                Else
                     Kline_Y1(7) = Kline_Y1(1) - A_SizeMM
                 End If
         End Select
@@ -1458,7 +1458,7 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
                 Kline_X1(7) = Kline_X1(1) + BoxWidthSize
                 If Dh <> 2 Then
                     Kline_Y1(7) = Kline_Y1(1)
-                ElseIf Dh = 2 Then
+                Else
                     Kline_Y1(7) = Kline_Y1(1) - A_SizeMM
                 End If
         End Select
@@ -1644,7 +1644,7 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
                 Kline_X1(7) = Kline_X1(1) + BoxWidthSize
                 If Dh <> 2 Then
                     Kline_Y1(7) = Kline_Y1(1)
-                ElseIf Dh = 2 Then
+                Else
                     Kline_Y1(7) = Kline_Y1(1) - A_SizeMM
                 End If
         End Select

@@ -575,7 +575,7 @@ Module 零件
                 Ix(7) = Ix(1) + BoxWidthSize
                 If Dh <> 2 Then
                     Iy(7) = Iy(1)
-                ElseIf Dh = 2 Then
+                Else
                     Iy(7) = Iy(1) - KL_x
                 End If
         End Select
