@@ -225,27 +225,21 @@ Public Class BA001_信封
         '開啟視窗會執行的程式'載入
 
         '讀取刀模(Cyan)
-        Dim str1, str2 As String
-        str1 = "Knife_C" : str2 = "DrawStarSet"
         ' Val turns a missing or non-numeric value into 0. A cutting-line colour of all zeros is
         ' handled after the width is read.
-        DrawStar1.KnifeC = Val(GetEnlyinf(str1, str2, 0))
+        DrawStar1.KnifeC = Val(GetEnlyinf("Knife_C", "DrawStarSet", 0))
 
         '讀取刀模(Manegent)
-        str1 = "Knife_M" : str2 = "DrawStarSet"
-        DrawStar1.KnifeM = Val(GetEnlyinf(str1, str2, 0))
+        DrawStar1.KnifeM = Val(GetEnlyinf("Knife_M", "DrawStarSet", 0))
 
         '讀取刀模(Yellow)
-        str1 = "Knife_Y" : str2 = "DrawStarSet"
-        DrawStar1.KnifeY = Val(GetEnlyinf(str1, str2, 0))
+        DrawStar1.KnifeY = Val(GetEnlyinf("Knife_Y", "DrawStarSet", 0))
 
         '讀取刀模(Key)
-        str1 = "Knife_K" : str2 = "DrawStarSet"
-        DrawStar1.KnifeK = Val(GetEnlyinf(str1, str2, 0))
+        DrawStar1.KnifeK = Val(GetEnlyinf("Knife_K", "DrawStarSet", 0))
 
         '讀取刀模(線寬)
-        str1 = "Knife_LineWidth" : str2 = "DrawStarSet"
-        DrawStar1.KnifeWidth = Val(GetEnlyinf(str1, str2, 0))
+        DrawStar1.KnifeWidth = Val(GetEnlyinf("Knife_LineWidth", "DrawStarSet", 0))
         ' Only a width of exactly 0 is replaced. For example, a missing Knife_LineWidth gives 0.2,
         ' and a negative value is kept as read.
         If DrawStar1.KnifeWidth = 0 Then DrawStar1.KnifeWidth = 0.2
@@ -256,24 +250,19 @@ Public Class BA001_信封
         End If
 
         '讀取摺線(Cyan)
-        str1 = "Kline_C" : str2 = "DrawStarSet"
-        DrawStar1.KlineC = Val(GetEnlyinf(str1, str2, 0))
+        DrawStar1.KlineC = Val(GetEnlyinf("Kline_C", "DrawStarSet", 0))
 
         '讀取摺線(Manegent)
-        str1 = "Kline_M" : str2 = "DrawStarSet"
-        DrawStar1.KlineM = Val(GetEnlyinf(str1, str2, 0))
+        DrawStar1.KlineM = Val(GetEnlyinf("Kline_M", "DrawStarSet", 0))
 
         '讀取摺線(Yellow)
-        str1 = "Kline_Y" : str2 = "DrawStarSet"
-        DrawStar1.KlineY = Val(GetEnlyinf(str1, str2, 0))
+        DrawStar1.KlineY = Val(GetEnlyinf("Kline_Y", "DrawStarSet", 0))
 
         '讀取摺線(Key)
-        str1 = "Kline_K" : str2 = "DrawStarSet"
-        DrawStar1.KlineK = Val(GetEnlyinf(str1, str2, 0))
+        DrawStar1.KlineK = Val(GetEnlyinf("Kline_K", "DrawStarSet", 0))
 
         '讀取摺線(線寬)
-        str1 = "Line_LineWidth" : str2 = "DrawStarSet"
-        DrawStar1.KlineWidth = Val(GetEnlyinf(str1, str2, 0))
+        DrawStar1.KlineWidth = Val(GetEnlyinf("Line_LineWidth", "DrawStarSet", 0))
         ' A fold-line width of 0 falls back to 0.2, the same as the cutting line.
         If DrawStar1.KlineWidth = 0 Then DrawStar1.KlineWidth = 0.2
         ' When all four fold-line CMYK values are 0, the colour becomes pure K=100, which differs

@@ -278,22 +278,11 @@ Public Class BA001_手提袋
     ''' below.
     ''' </summary>
     Private Sub StarUp_frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim 分, 段 As String
-        分 = "Knife_C"
-        段 = "DrawStarSet"
-        DrawStar1.KnifeC = Val(GetEnlyinf(分, 段, 0))
-        分 = "Knife_M"
-        段 = "DrawStarSet"
-        DrawStar1.KnifeM = Val(GetEnlyinf(分, 段, 0))
-        分 = "Knife_Y"
-        段 = "DrawStarSet"
-        DrawStar1.KnifeY = Val(GetEnlyinf(分, 段, 0))
-        分 = "Knife_K"
-        段 = "DrawStarSet"
-        DrawStar1.KnifeK = Val(GetEnlyinf(分, 段, 0))
-        分 = "Knife_LineWidth"
-        段 = "DrawStarSet"
-        DrawStar1.KnifeWidth = Val(GetEnlyinf(分, 段, 0))
+        DrawStar1.KnifeC = Val(GetEnlyinf("Knife_C", "DrawStarSet", 0))
+        DrawStar1.KnifeM = Val(GetEnlyinf("Knife_M", "DrawStarSet", 0))
+        DrawStar1.KnifeY = Val(GetEnlyinf("Knife_Y", "DrawStarSet", 0))
+        DrawStar1.KnifeK = Val(GetEnlyinf("Knife_K", "DrawStarSet", 0))
+        DrawStar1.KnifeWidth = Val(GetEnlyinf("Knife_LineWidth", "DrawStarSet", 0))
         ' A width of 0 falls back to 0.2.
         If DrawStar1.KnifeWidth = 0 Then
             DrawStar1.KnifeWidth = 0.2
@@ -304,21 +293,11 @@ Public Class BA001_手提袋
             DrawStar1.KnifeY = 100
             DrawStar1.KnifeC = 100
         End If
-        分 = "Kline_C"
-        段 = "DrawStarSet"
-        DrawStar1.KlineC = Val(GetEnlyinf(分, 段, 0))
-        分 = "Kline_M"
-        段 = "DrawStarSet"
-        DrawStar1.KlineM = Val(GetEnlyinf(分, 段, 0))
-        分 = "Kline_Y"
-        段 = "DrawStarSet"
-        DrawStar1.KlineY = Val(GetEnlyinf(分, 段, 0))
-        分 = "Kline_K"
-        段 = "DrawStarSet"
-        DrawStar1.KlineK = Val(GetEnlyinf(分, 段, 0))
-        分 = "Line_LineWidth"
-        段 = "DrawStarSet"
-        DrawStar1.KlineWidth = Val(GetEnlyinf(分, 段, 0))
+        DrawStar1.KlineC = Val(GetEnlyinf("Kline_C", "DrawStarSet", 0))
+        DrawStar1.KlineM = Val(GetEnlyinf("Kline_M", "DrawStarSet", 0))
+        DrawStar1.KlineY = Val(GetEnlyinf("Kline_Y", "DrawStarSet", 0))
+        DrawStar1.KlineK = Val(GetEnlyinf("Kline_K", "DrawStarSet", 0))
+        DrawStar1.KlineWidth = Val(GetEnlyinf("Line_LineWidth", "DrawStarSet", 0))
         If DrawStar1.KlineWidth = 0 Then
             DrawStar1.KlineWidth = 0.2
         End If
