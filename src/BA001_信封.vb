@@ -284,8 +284,6 @@ Public Class BA001_信封
 
     Private Sub StarUp_frm_FormClosing(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' 開啟視窗關閉前檢查該檔案是否儲存
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         ' Settings are saved before the question is asked, so they are saved even when the user
         ' cancels the close.
         My.Settings.Save()

@@ -267,8 +267,6 @@ Public Class BA001_其他稿件
     ''' answers No and the close is cancelled.
     ''' </summary>
     Private Sub StarUp_frm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         '確定要結束該程式嗎？
         My.Settings.Save()
         If MsgBox(My.Resources.確定要結束嗎, MsgBoxStyle.YesNo) = MsgBoxResult.No Then

@@ -236,8 +236,6 @@ Public Class BA001_卷宗夾
     End Sub
 
     Private Sub StarUp_frm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 
         ' Settings are saved before the user is asked, so they are written even when the close is
         ' cancelled.

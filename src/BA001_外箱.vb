@@ -257,8 +257,6 @@ Public Class BA001_外箱
 
     Private Sub StarUp_frm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 
         ' Settings are saved before the question is asked, so they are written even when the user
         ' answers No and the form stays open.

@@ -322,8 +322,6 @@ Public Class BA001_手提袋
     ''' question is asked for every close reason.
     ''' </summary>
     Private Sub StarUp_frm_FormClosing(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         My.Settings.Save()
 
         Select Case MsgBox(My.Resources.確定要結束嗎, MsgBoxStyle.YesNo)

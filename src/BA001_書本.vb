@@ -262,8 +262,6 @@ Public Class BA001_書本
     End Sub
 
     Private Sub StarUp_frm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 
         '也存到設定檔 My.Settings.Save();
         My.Settings.Save()

@@ -237,8 +237,6 @@ Public Class BA001_緩衝包材1
     End Sub
 
     Private Sub StarUp_frm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim cancel As Boolean = eventArgs.Cancel
-        Dim closeReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         ' Settings are saved before the confirmation prompt, so they are saved even when the user
         ' cancels closing.
         My.Settings.Save()
