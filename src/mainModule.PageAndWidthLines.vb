@@ -2,13 +2,6 @@ Imports System.Resources
 
 Partial Module mainModule
     Public Sub SizelineW1(ByVal x1 As Double, ByVal y As Double, ByVal x2 As Double, ByVal TxtX As Single, Optional ByVal Txty As Single = 0)
-        Dim P1, P2 As Object
-
-        Dim Txt As Single = 0
-        Dim Angle As Single = 0
-
-        P1 = DRAW.CreateSnapPoint(x1, y)
-        P2 = DRAW.CreateSnapPoint(x2, y)
         ' Both points share y, so the dimension is horizontal and measures x2 - x1, e.g. 10 to 60
         ' gives 50.
         DRAW.ActiveLayer.CreateLinearDimension(0, DRAW.CreateSnapPoint(x1, y), DRAW.CreateSnapPoint(x2, y), True, Txty, TxtX, 0, 2, True, 14, 1, False, False, True, "", "", -1, DRAW.ArrowHeads(1), DRAW.CreateCMYKColor(100, 100, 0, 0), "Arial", 10, DRAW.CreateCMYKColor(100, 0, 0, 0))

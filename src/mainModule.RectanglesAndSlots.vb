@@ -34,7 +34,6 @@ Partial Module mainModule
 
     '#####----------插孔
     Public Function 插孔(ByVal X As Single, ByVal Y As Single, ByVal H As Single, ByVal W As Single, ByVal HorV As Integer)
-        Dim temp As Object = DRAW.ActiveSelectionRange
         ' H is added to X and W to Y, so H is the horizontal extent and W the vertical one; all
         ' four corners get 90.
         Dim o1 As Object = DRAW.ActiveLayer.CreateRectangle(X, Y, X + H, Y + W, 90, 90, 90, 90)

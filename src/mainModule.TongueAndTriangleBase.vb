@@ -11,15 +11,10 @@ Partial Module mainModule
         Dim p2(30) As Single
         Dim p11(10) As Single
         Dim p12(10) As Single
-        Dim p21(40) As Single
-        Dim p22(40) As Single
         Dim crv_h As Single   '曲率高
         Dim crv_a As Single   '起終角度
         Dim crv_b As Single   '底邊長
-        Dim crv_y As Single   '曲底線
-        Dim crv_x As Single   '能動弧
-        Dim Tu(10) As Object, l1 As Single
-        Dim py As Single
+        Dim Tu(10) As Object
 
         ' All arc sizes scale with TonH alone. For example, TonH 100 and P_dh 10 give crv_h 20,
         ' crv_a 25 and crv_b 25 / 80 * 20 = 6.25.
@@ -206,12 +201,7 @@ Partial Module mainModule
     ''' it gives infinity or NaN instead of raising an error.
     ''' </summary>
     Public Function 三角型底邊(ByVal 大底邊 As Single, ByVal 大對邊 As Single, ByVal 小對邊 As Single) As Single
-        Dim a As Single, b As Single, c As Single, d As Single
-        a = 大底邊
-        b = 大對邊
-        d = 小對邊
-        三角型底邊 = _
-            a / b * d
+        三角型底邊 = 大底邊 / 大對邊 * 小對邊
 
     End Function
 
