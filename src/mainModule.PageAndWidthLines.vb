@@ -4,14 +4,14 @@ Partial Module mainModule
     Public Sub SizelineW1(ByVal x1 As Double, ByVal y As Double, ByVal x2 As Double, ByVal TxtX As Single, Optional ByVal Txty As Single = 0)
         ' Both points share y, so the dimension is horizontal and measures x2 - x1, e.g. 10 to 60
         ' gives 50.
-        DRAW.ActiveLayer.CreateLinearDimension(0, DRAW.CreateSnapPoint(x1, y), DRAW.CreateSnapPoint(x2, y), True, Txty, TxtX, 0, 2, True, 14, 1, False, False, True, "", "", -1, DRAW.ArrowHeads(1), DRAW.CreateCMYKColor(100, 100, 0, 0), "Arial", 10, DRAW.CreateCMYKColor(100, 0, 0, 0))
+        DRAW.ActiveLayer.CreateLinearDimension(cdrDimensionHorizontal, DRAW.CreateSnapPoint(x1, y), DRAW.CreateSnapPoint(x2, y), True, Txty, TxtX, cdrDimensionStyleDecimal, 2, True, cdrDimensionUnitCentimeters, cdrDimensionWithinLine, False, False, True, "", "", -1, DRAW.ArrowHeads(1), DRAW.CreateCMYKColor(100, 100, 0, 0), "Arial", 10, DRAW.CreateCMYKColor(100, 0, 0, 0))
     End Sub
 
     Public Sub SetNewPage()
         ' The unit is set on the application and on the new document, so both use the same unit.
-        DRAW.Unit = 4
+        DRAW.Unit = cdrCentimeter
         DrawStar1.doc1 = DRAW.CreateDocument
-        DrawStar1.doc1.Unit = 4
+        DrawStar1.doc1.Unit = cdrCentimeter
         DrawStar1.doc1.Pages(1).CreateLayer(My.Resources.製稿圖層)
         DrawStar1.doc1.Pages(1).CreateLayer(My.Resources.尺寸台紙)
         DrawStar1.doc1.Pages(1).CreateLayer(My.Resources.裁切線)

@@ -24,7 +24,7 @@ Partial Module mainModule
 
         PX(0) = X : PY(0) = Y
         Select Case RL
-            Case 0
+            Case DsLeft
                 PX(1) = PX(0) - HY
                 PY(1) = PY(0)
                 LineGO1(PX, PY, 0, 1, 0)
@@ -53,7 +53,7 @@ Partial Module mainModule
                 PX(5) = PX(4) + HY
                 PY(5) = PY(4)
                 LineGO1(PX, PY, 4, 5, 0)
-            Case 1
+            Case dsRight
                 PX(1) = PX(0) + HY
                 PY(1) = PY(0)
                 LineGO1(PX, PY, 0, 1, 0)
