@@ -6,7 +6,7 @@ Imports VB = Microsoft.VisualBasic
 Partial Module mainModule
 
     '蝴蝶動
-    Public Sub 蝴蝶動標準型(ByVal X As Single, ByVal Y As Single, ByVal W As Single, ByVal h As Single, ByVal ByValS As Integer)
+    Public Sub 蝴蝶動標準型(ByVal X As Single, ByVal Y As Single, ByVal W As Single, ByVal h As Single, ByVal UpDn As Integer)
         Dim Px(20) As Single
         Dim Py(20) As Single
         Dim 夾 As Single
@@ -16,7 +16,7 @@ Partial Module mainModule
         ' 夾 is half of h and 寬 is what is left of half of W after h and 夾, so the tips land at X -
         ' W/2 and X + W/2. For example, W = 100 and h = 20 give 夾 = 10, 寬 = 20, and tips at X - 50
         ' and X + 50. If W is below 3h, 寬 goes negative and the P2-to-P3 edge runs backwards.
-        If ByValS = 0 Then
+        If UpDn = 0 Then
             Px(0) = X - h
             Py(0) = Y
             Px(1) = Px(0) + h
