@@ -45,7 +45,6 @@ Public Class BA001_信封
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim resources As System.Resources.ResourceManager = My.Resources.Resources.ResourceManager
         ' ListBox1.Text is matched against resource strings, so the list items in the form
         ' resources and these strings must come from the same culture. A text that matches no Case
         ' leaves the previous image in PictureBox1.
@@ -203,7 +202,6 @@ Public Class BA001_信封
             Button1.Enabled = True
         End If
 
-        resources = Nothing
 
     End Sub
 

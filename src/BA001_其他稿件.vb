@@ -35,7 +35,6 @@ Public Class BA001_其他稿件
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim rm As System.Resources.ResourceManager = My.Resources.ResourceManager
         ' The selected text is matched against resource strings from the same culture as the list
         ' items, so both must be localized together. If nothing matches, the previous preview
         ' picture stays.
@@ -197,7 +196,6 @@ Public Class BA001_其他稿件
         Else
             Button1.Enabled = True
         End If
-        rm = Nothing
     End Sub
 
     ''' <summary>

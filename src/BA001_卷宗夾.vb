@@ -29,7 +29,6 @@ Public Class BA001_卷宗夾
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim MYresources As System.Resources.ResourceManager = My.Resources.ResourceManager
         ' The list items and these case labels are read from resources under the same UI culture,
         ' so they match only while both carry the same language. Text with no matching case leaves
         ' the previous preview picture in place.
@@ -183,7 +182,6 @@ Public Class BA001_卷宗夾
         Else
             Button1.Enabled = True
         End If
-        MYresources = Nothing
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

@@ -36,7 +36,6 @@ Public Class BA001_外箱
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
 
-        Dim langResource As System.Resources.ResourceManager = My.Resources.Resources.ResourceManager
 
         ' Matches the list text against localized resource strings. The list items and these
         ' strings must come from the same language, or no Case matches. With no Case Else, a
@@ -196,7 +195,6 @@ Public Class BA001_外箱
         Else
             Button1.Enabled = True
         End If
-        langResource = Nothing
     End Sub
 
 

@@ -59,7 +59,6 @@ Public Class BA001_手提袋
     ''' </summary>
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
 
-        Dim obbjResourceManager As System.Resources.ResourceManager = My.Resources.ResourceManager
         Select Case ListBox1.Text
             Case My.Resources.袖套
                 PictureBox1.Image = My.Resources.袖套立體白底
@@ -256,7 +255,6 @@ Public Class BA001_手提袋
         Else
             Button1.Enabled = True
         End If
-        obbjResourceManager = Nothing
 
     End Sub
 

@@ -43,7 +43,6 @@ Public Class BA001_書本
 #End Region
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim resources = My.Resources.ResourceManager
         ' Items are matched by their displayed text against localized resource strings. A list
         ' item must read exactly the same as its My.Resources string in the current UI culture. An
         ' item that matches no case keeps the previous picture.
@@ -206,7 +205,6 @@ Public Class BA001_書本
         Else
             Button1.Enabled = True
         End If
-        resources = Nothing
     End Sub
 
     ''' <summary>

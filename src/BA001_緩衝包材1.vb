@@ -26,8 +26,6 @@ Public Class BA001_緩衝包材1
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim rm As System.Resources.ResourceManager
-        rm = My.Resources.ResourceManager
         ' The selected text is compared with localized resource strings, so list items and
         ' resources must resolve under the same UI culture. Text matching no case leaves the
         ' previous preview image in place.
@@ -182,7 +180,6 @@ Public Class BA001_緩衝包材1
         Else
             Button1.Enabled = True
         End If
-        rm = Nothing
 
     End Sub
 
