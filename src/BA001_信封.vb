@@ -202,7 +202,6 @@ Public Class BA001_信封
             Button1.Enabled = True
         End If
 
-
     End Sub
 
     ''' <summary>

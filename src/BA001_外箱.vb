@@ -36,7 +36,6 @@ Public Class BA001_外箱
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
 
-
         ' Matches the list text against localized resource strings. The list items and these
         ' strings must come from the same language, or no Case matches. With no Case Else, a
         ' missing match leaves the previous preview image in place.
@@ -254,7 +253,6 @@ Public Class BA001_外箱
     End Sub
 
     Private Sub StarUp_frm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-
 
         ' Settings are saved before the question is asked, so they are written even when the user
         ' answers No and the form stays open.

@@ -1,10 +1,10 @@
 Imports System.Resources
 
 Partial Module mainModule
-    Public Sub SizelineW1(ByVal x1 As Double, ByVal y As Double, ByVal x2 As Double, ByVal TxtX As Single, Optional ByVal Txty As Single = 0)
+    Public Sub SizelineW1(ByVal x1 As Double, ByVal y As Double, ByVal x2 As Double, ByVal TxtY As Single, Optional ByVal TxtX As Single = 0)
         ' Both points share y, so the dimension is horizontal and measures x2 - x1, e.g. 10 to 60
         ' gives 50.
-        DRAW.ActiveLayer.CreateLinearDimension(cdrDimensionHorizontal, DRAW.CreateSnapPoint(x1, y), DRAW.CreateSnapPoint(x2, y), True, Txty, TxtX, cdrDimensionStyleDecimal, 2, True, cdrDimensionUnitCentimeters, cdrDimensionWithinLine, False, False, True, "", "", -1, DRAW.ArrowHeads(1), DRAW.CreateCMYKColor(100, 100, 0, 0), "Arial", 10, DRAW.CreateCMYKColor(100, 0, 0, 0))
+        DRAW.ActiveLayer.CreateLinearDimension(cdrDimensionHorizontal, DRAW.CreateSnapPoint(x1, y), DRAW.CreateSnapPoint(x2, y), True, TxtX, TxtY, cdrDimensionStyleDecimal, 2, True, cdrDimensionUnitCentimeters, cdrDimensionWithinLine, False, False, True, "", "", -1, DRAW.ArrowHeads(1), DRAW.CreateCMYKColor(100, 100, 0, 0), "Arial", 10, DRAW.CreateCMYKColor(100, 0, 0, 0))
     End Sub
 
     Public Sub SetNewPage()
