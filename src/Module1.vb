@@ -166,9 +166,7 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
                 Rad_X2 = Rad_X3 + (RadiusLong - ContralSiez)
                 Rad_Y2 = Rad_Y3
         End Select
-        Dim s As Object
-        s = DRAW.ActiveLayer.CreateCurveSegment2(Rad_X1, Rad_Y1, Rad_X1, Rad_Y1, Rad_X2, Rad_Y2, Rad_X3, Rad_Y3)
-        s.Fill.ApplyNoFill()
+        DRAW.ActiveLayer.CreateCurveSegment2(Rad_X1, Rad_Y1, Rad_X1, Rad_Y1, Rad_X2, Rad_Y2, Rad_X3, Rad_Y3).Fill.ApplyNoFill()
     End Sub
     ''' <summary>
     ''' Draws one dust flap as a seven-point open polyline shape through LineGO. LR picks one of
@@ -319,7 +317,6 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     Public Function TonugLine(ByRef x As Single, ByRef y As Single, ByRef L As Single, ByRef TL As Single, ByRef tw As Single, ByRef TR As Single, ByRef UpDown As String)
         Dim Kline_X(20) As Single  '前片形
         Dim Kline_Y(20) As Single  '前片形
-        Dim Obj_Up(10) As Object
         Dim TH As Single
         ' The buckle sits at y - TL for "up" and y + TL for "down". Any other UpDown leaves TH at
         ' 0, so the buckle sits on the line.
@@ -338,9 +335,8 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         Kline_X(3) = Kline_X(0) + L
         Kline_Y(3) = Kline_Y(1)
         LineGO1(Kline_X, Kline_Y, 0, 1, 0)
-        Obj_Up(2) = mainModule.TongueBuckle(Kline_X(1), Kline_Y(1) - TH, TL, tw, TR, UpDown)
+        TonugLine = mainModule.TongueBuckle(Kline_X(1), Kline_Y(1) - TH, TL, tw, TR, UpDown)
         LineGO1(Kline_X, Kline_Y, 2, 3, 0)
-        TonugLine = Obj_Up(2)
     End Function
 
     ''' <summary>
@@ -382,7 +378,6 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     ''' + InsSW). Example, InsSL 8 and InsSW 3 span 22.
     ''' </summary>
     Public Sub InsertdowA(ByRef x As Single, ByRef y As Single, ByRef lr As Single, ByRef InsSL As Single, ByRef InsSW As Single, ByRef InsSH As Single, ByRef fm As Single, Optional ByVal AppInor As Integer = 0) ' 棚趺広
-        Dim Obj(16) As Object
         Dim Kline_X(50) As Single  '前片形
         Dim Kline_Y(50) As Single  '前片形
         Dim PaperDep As Single = fm    '用紙厚さ
@@ -451,9 +446,8 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
 
         Dim Earc As Single, EarY As Single, EarYB As Single
         Dim EarXSD As Single, EarXSU As Single, EarYS As Single, TS As Single
-        Dim W1 As Single, W4 As Single, W6 As Single
+        Dim W1 As Single, W4 As Single
         Dim ArcXA As Single, ArcYA As Single
-        Dim Obj(16) As Object
         Dim Kline_X(50) As Single  '前片形
         Dim Kline_Y(50) As Single  '前片形
         Dim DRAWL4 As Single
@@ -462,7 +456,7 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         Dim Fix02 As Single
         Dim W3 As Single
         Dim W5 As Single
-        Dim W7 As Single, W8 As Single
+        Dim W8 As Single
 
         If PaperDep > 0.2 Then
             Fix02 = 0.2
@@ -661,7 +655,6 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         Dim Kline_X(100) As Single  '前片形
         Dim Kline_Y(100) As Single  '前片形
 
-        Dim ArcSD As Single = D / 2
         Dim ArcSU As Single = D / 2 + PaperDep
         Dim W4 As Single
         Dim W6 As Single, W7 As Single
@@ -738,7 +731,6 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     Public Sub 插底左右(ByVal X As Single, ByVal Y As Single, ByVal W As Single, ByVal D As Single, ByVal PaperDep As Single, ByVal RL As Integer)
         Dim Kline_X(100) As Single  '前片形
         Dim Kline_Y(100) As Single  '前片形
-        Dim ArcSD As Single = D / 2
         Dim ArcSU As Single = D / 2 + PaperDep
         Dim W3 As Single
         Dim W4 As Single
@@ -973,19 +965,15 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     ''' other xy draws nothing.
     ''' </summary>
     Public Sub GuideLine(ByRef LOCATEX As Single, ByRef xy As Short)
-        Dim master As Object
-
         Select Case xy
             Case 1 'Rectangular Line 横
 
-                master = DRAW.ActiveDocument.activelayer
-                master.CreateGuide(LOCATEX, 25.0, LOCATEX, 90.0)
+                DRAW.ActiveDocument.activelayer.CreateGuide(LOCATEX, 25.0, LOCATEX, 90.0)
 
 
             Case 0
 
-                master = DRAW.ActiveDocument.activelayer
-                master.CreateGuide(32.0, LOCATEX, 0.0, LOCATEX)
+                DRAW.ActiveDocument.activelayer.CreateGuide(32.0, LOCATEX, 0.0, LOCATEX)
         End Select
     End Sub
 
@@ -1002,9 +990,6 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         Dim X1 As Single
         Dim Y1 As Single
         Dim ArltaSize As Object = 0.5
-        Dim StarX As Short
-        Dim R As Short
-        Dim COL As Short
         If S = 0 Then
             A1 = x
             X1 = y - ArltaSize
