@@ -450,7 +450,6 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         Dim ArcXA As Single, ArcYA As Single
         Dim Kline_X(50) As Single  '前片形
         Dim Kline_Y(50) As Single  '前片形
-        Dim DRAWL4 As Single
         Dim PaperDepth As Single = fm
         Dim PaperDep As Single
         Dim Fix02 As Single
@@ -498,10 +497,6 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         Kline_Y(2) = ArcYA - W3
         Kline_X(2) = ArcXA
 
-        DRAWL4 = W4 - W8 - (PaperDepth + Fix02)
-        If DRAWL4 > InsSW Then
-            DRAWL4 = InsSW
-        End If
         EarXSU = ArcXA + (W4 - W8 - (PaperDepth + Fix02))
         EarYS = ArcYA - W3
         Kline_Y(3) = EarYS
@@ -803,13 +798,8 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         Dim W3 As Single
         Dim W4 As Single
         Dim W6 As Single
-        Dim W8 As Single, Fix02 As Single
+        Dim W8 As Single
 
-        If PaperDep > 0.2 Then
-            Fix02 = 0.2
-        Else
-            Fix02 = 0.1
-        End If
         ' Example, insSW 8, insSH 3 and PaperDep 0.05: W5 is 2, W3 is 2 capped to 1.5, W4 1.45, W6
         ' 1.5 and W8 0.2. The slot then runs from X + 1.5 to X + 6.5.
         W5 = Int(insSH / 3 * 100) / 100 * 2
@@ -864,21 +854,14 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         Dim Kline_Y(100) As Single  '前片形
         Dim W5 As Single
         Dim W3 As Single
-        Dim W4 As Single
         Dim W8 As Single
-        Dim W6 As Single, Fix02 As Single, W7 As Single
+        Dim W6 As Single, W7 As Single
 
-        If PaperDep > 0.2 Then
-            Fix02 = 0.2
-        Else
-            Fix02 = 0.1
-        End If
         ' Example, insSW 8 and insSH 3: W3 is 1.5, W7 1.5, W5 2 and W8 0.2, so the top edge runs
         ' from X + 1.7 to X + 6.3.
         W5 = Int(insSH / 3 * 100) / 100 * 2
         W3 = Int(insSW / 4 * 100) / 100
         If W3 > (insSH / 2) Then W3 = insSH / 2
-        W4 = W3 - PaperDep
         W6 = insSW - W3 * 2
         W7 = Int((insSH / 2) * 100) / 100
         W8 = Int((W5 / 9) * 10) / 10
@@ -983,45 +966,25 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     ''' 0,0.
     ''' </summary>
     Public Sub DrawLineArta1(ByRef x As Single, ByRef y As Single, ByRef S As Single)      '矢印
-        Dim A0 As Single
-        Dim A1 As Single
         Dim Kline_X(10) As Single
         Dim Kline_Y(10) As Single
-        Dim X1 As Single
-        Dim Y1 As Single
         Dim ArltaSize As Object = 0.5
         If S = 0 Then
-            A1 = x
-            X1 = y - ArltaSize
-            A0 = A1
-            Y1 = X1 - 0.5
             Kline_X(1) = x
             Kline_Y(1) = y - ArltaSize
             Kline_X(2) = Kline_X(1)
             Kline_Y(2) = Kline_Y(1) - 0.5
         ElseIf S = 1 Then
-            A1 = x - ArltaSize
-            X1 = y
-            A0 = A1 - 0.5
-            Y1 = X1
             Kline_X(1) = x - ArltaSize
             Kline_Y(1) = y
             Kline_X(2) = Kline_X(1) - 0.5
             Kline_Y(2) = Kline_Y(1)
         ElseIf S = 2 Then
-            A1 = x + ArltaSize
-            X1 = y
-            A0 = A1 + 0.5
-            Y1 = X1
             Kline_X(1) = x + ArltaSize
             Kline_Y(1) = y
             Kline_X(2) = Kline_X(1) + 0.5
             Kline_Y(2) = Kline_Y(1)
         ElseIf S = 3 Then
-            A1 = x
-            X1 = y + ArltaSize
-            A0 = A1
-            Y1 = X1 + 0.5
             Kline_X(1) = x
             Kline_Y(1) = y + ArltaSize
             Kline_X(2) = Kline_X(1)
