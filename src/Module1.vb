@@ -115,55 +115,55 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
 
     '----------------------------------------------------------------------
 
-    Public Sub LeftRadian(ByRef Rad_X1 As Single, ByRef Rad_Y1 As Single, ByRef RadiusLong As Single, ByRef ContralSiez As Single, ByRef RL As Short, ByRef Direction As Short)
+    Public Sub LeftRadian(ByRef Rad_X1 As Single, ByRef Rad_Y1 As Single, ByRef RadiusLong As Single, ByRef ControlSize As Single, ByRef RL As Short, ByRef Direction As Short)
         Dim Rad_X2 As Single, Rad_Y2 As Single, Rad_X3 As Single, Rad_Y3 As Single
-        Dim ContralR As Single, ContralY As Single
+        Dim ControlX As Single, ControlY As Single
         Dim SolidX As Single, SolidY As Single
 
-        ' With Direction 0, ContralR and ContralY keep their default 0. Example, RL 2 and
+        ' With Direction 0, ControlX and ControlY keep their default 0. Example, RL 2 and
         ' RadiusLong 0.3: end (X1-0.3, Y1-0.3), control (X1+0.3, Y1). With Direction 1 the control
-        ' becomes (X1, Y1-(0.3-ContralSiez)).
+        ' becomes (X1, Y1-(0.3-ControlSize)).
         If Direction = 0 Then
             SolidX = RadiusLong
             SolidY = 0
         Else
-            ContralR = 0
-            ContralY = ContralSiez
+            ControlX = 0
+            ControlY = ControlSize
             SolidX = 0
             SolidY = RadiusLong
         End If
-        ' Cases 4 and 5 use ContralSiez whatever Direction is. An RL outside 0 to 5 leaves the end
+        ' Cases 4 and 5 use ControlSize whatever Direction is. An RL outside 0 to 5 leaves the end
         ' and control points at 0,0.
         Select Case RL
             Case 0
                 Rad_X2 = Rad_X1
-                Rad_Y2 = Rad_Y1 + RadiusLong - ContralY
-                Rad_X3 = Rad_X1 + RadiusLong - ContralR
+                Rad_Y2 = Rad_Y1 + RadiusLong - ControlY
+                Rad_X3 = Rad_X1 + RadiusLong - ControlX
                 Rad_Y3 = Rad_Y1 + RadiusLong
             Case 1
                 Rad_X2 = Rad_X1 + RadiusLong
-                Rad_Y2 = Rad_Y1 - ContralY
+                Rad_Y2 = Rad_Y1 - ControlY
                 Rad_X3 = Rad_X1 + RadiusLong
                 Rad_Y3 = Rad_Y1 - RadiusLong
             Case 2
                 Rad_X3 = Rad_X1 - RadiusLong
                 Rad_Y3 = Rad_Y1 - RadiusLong
-                Rad_X2 = Rad_X1 + (SolidX - ContralR)
-                Rad_Y2 = Rad_Y1 - (SolidY - ContralY)
+                Rad_X2 = Rad_X1 + (SolidX - ControlX)
+                Rad_Y2 = Rad_Y1 - (SolidY - ControlY)
             Case 3
-                Rad_X2 = Rad_X1 - RadiusLong - ContralR
-                Rad_Y2 = Rad_Y1 + ContralY
+                Rad_X2 = Rad_X1 - RadiusLong - ControlX
+                Rad_Y2 = Rad_Y1 + ControlY
                 Rad_X3 = Rad_X1 - RadiusLong
                 Rad_Y3 = Rad_Y1 + RadiusLong
             Case 4
                 Rad_X3 = Rad_X1 + RadiusLong
                 Rad_Y3 = Rad_Y1 - RadiusLong
-                Rad_X2 = Rad_X3 - ContralSiez
+                Rad_X2 = Rad_X3 - ControlSize
                 Rad_Y2 = Rad_Y3
             Case 5
                 Rad_X3 = Rad_X1 - RadiusLong
                 Rad_Y3 = Rad_Y1 - RadiusLong
-                Rad_X2 = Rad_X3 + (RadiusLong - ContralSiez)
+                Rad_X2 = Rad_X3 + (RadiusLong - ControlSize)
                 Rad_Y2 = Rad_Y3
         End Select
         DRAW.ActiveLayer.CreateCurveSegment2(Rad_X1, Rad_Y1, Rad_X1, Rad_Y1, Rad_X2, Rad_Y2, Rad_X3, Rad_Y3).Fill.ApplyNoFill()
@@ -340,20 +340,20 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     End Function
 
     ''' <summary>
-    ''' Creates one new shape per call: the open polyline through StarX to EndRX inclusive, with no
+    ''' Creates one new shape per call: the open polyline through FirstIndex to LastIndex inclusive, with no
     ''' fill, the COL outline colour and the name "DrawStar_Line".
     ''' </summary>
-    Public Sub LineGO(ByRef Lox() As Single, ByRef Loy() As Single, ByRef StarX As Short, ByRef EndRX As Short, ByRef COL As Short)
+    Public Sub LineGO(ByRef Lox() As Single, ByRef Loy() As Single, ByRef FirstIndex As Short, ByRef LastIndex As Short, ByRef COL As Short)
         Dim Obj As Object
         Dim i As Integer
         Dim QQ As Object
         ' The zero-length segment makes the shape on the active layer. Its real path only arrives
         ' with CopyAssign, so the name and colour are set on QQ, not on Obj.
-        QQ = DRAW.ActiveLayer.CreateLineSegment(Lox(StarX), Loy(StarX), Lox(StarX), Loy(StarX))
+        QQ = DRAW.ActiveLayer.CreateLineSegment(Lox(FirstIndex), Loy(FirstIndex), Lox(FirstIndex), Loy(FirstIndex))
         QQ.Fill.ApplyNoFill()
         Obj = DRAW.ActiveDocument.CreateCurve
-        With Obj.CreateSubPath(Lox(StarX), Loy(StarX))
-            For i = StarX + 1 To EndRX
+        With Obj.CreateSubPath(Lox(FirstIndex), Loy(FirstIndex))
+            For i = FirstIndex + 1 To LastIndex
                 .AppendLineSegment(Lox(i), Loy(i))
             Next i
         End With
@@ -914,20 +914,20 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     End Sub
 
     ''' <summary>
-    ''' Builds a closed polygon shape from StarX to EndRX. The outline comes from SetProperties with
+    ''' Builds a closed polygon shape from FirstIndex to LastIndex. The outline comes from SetProperties with
     ''' width argument 0 and colour CMYK 0/0/0/100, and the fill is uniform CMYK from C, M, y and K.
     ''' Returns the shape and leaves crv pointing at this new curve.
     ''' </summary>
-    Public Function LineGOB(ByRef Lox() As Single, ByRef Loy() As Single, ByRef StarX As Short, ByRef EndRX As Short, ByRef C As Short, ByRef M As Short, ByRef y As Short, ByRef K As Short)
+    Public Function LineGOB(ByRef Lox() As Single, ByRef Loy() As Single, ByRef FirstIndex As Short, ByRef LastIndex As Short, ByRef C As Short, ByRef M As Short, ByRef y As Short, ByRef K As Short)
         Dim Obj, QQ As Object
         Dim i As Int16
 
-        QQ = DRAW.ActiveLayer.CreateLineSegment(Lox(StarX), Loy(StarX), Lox(StarX), Loy(StarX))
+        QQ = DRAW.ActiveLayer.CreateLineSegment(Lox(FirstIndex), Loy(FirstIndex), Lox(FirstIndex), Loy(FirstIndex))
         QQ.Fill.ApplyNoFill()
 
         crv = DRAW.ActiveDocument.CreateCurve
-        With crv.CreateSubPath(Lox(StarX), Loy(StarX))
-            For i = StarX + 1 To EndRX
+        With crv.CreateSubPath(Lox(FirstIndex), Loy(FirstIndex))
+            For i = FirstIndex + 1 To LastIndex
                 .AppendLineSegment(Lox(i), Loy(i))
             Next i
             .Closed = True
@@ -961,32 +961,32 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     End Sub
 
     ''' <summary>
-    ''' Draws a tick 0.5 long into crv, offset ArltaSize (0.5) from (x, y): S 0 below, S 1 to the
+    ''' Draws a tick 0.5 long into crv, offset TickOffset (0.5) from (x, y): S 0 below, S 1 to the
     ''' left, S 2 to the right. S 3 runs from y + 0.5 back to y. Any other S leaves both points at
     ''' 0,0.
     ''' </summary>
     Public Sub DrawLineArta1(ByRef x As Single, ByRef y As Single, ByRef S As Single)      '矢印
         Dim Kline_X(10) As Single
         Dim Kline_Y(10) As Single
-        Dim ArltaSize As Object = 0.5
+        Dim TickOffset As Object = 0.5
         If S = 0 Then
             Kline_X(1) = x
-            Kline_Y(1) = y - ArltaSize
+            Kline_Y(1) = y - TickOffset
             Kline_X(2) = Kline_X(1)
             Kline_Y(2) = Kline_Y(1) - 0.5
         ElseIf S = 1 Then
-            Kline_X(1) = x - ArltaSize
+            Kline_X(1) = x - TickOffset
             Kline_Y(1) = y
             Kline_X(2) = Kline_X(1) - 0.5
             Kline_Y(2) = Kline_Y(1)
         ElseIf S = 2 Then
-            Kline_X(1) = x + ArltaSize
+            Kline_X(1) = x + TickOffset
             Kline_Y(1) = y
             Kline_X(2) = Kline_X(1) + 0.5
             Kline_Y(2) = Kline_Y(1)
         ElseIf S = 3 Then
             Kline_X(1) = x
-            Kline_Y(1) = y + ArltaSize
+            Kline_Y(1) = y + TickOffset
             Kline_X(2) = Kline_X(1)
             Kline_Y(2) = Kline_Y(1) - 0.5
         End If
@@ -1168,13 +1168,13 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         CorelCentimeters = f / 2.545
     End Function
     ''' <summary>
-    ''' Adds one open subpath through points StarX to EndRX, both inclusive, to crv. It creates no
-    ''' shape and sets no colour. With StarX equal to EndRX the subpath is a single point.
+    ''' Adds one open subpath through points FirstIndex to LastIndex, both inclusive, to crv. It creates no
+    ''' shape and sets no colour. With FirstIndex equal to LastIndex the subpath is a single point.
     ''' </summary>
-    Public Sub LineGO1(ByRef Lox() As Single, ByRef Loy() As Single, ByRef StarX As Short, ByRef EndRX As Short, ByRef COL As Short)
+    Public Sub LineGO1(ByRef Lox() As Single, ByRef Loy() As Single, ByRef FirstIndex As Short, ByRef LastIndex As Short, ByRef COL As Short)
         Dim i As Integer
-        With crv.CreateSubPath(Lox(StarX), Loy(StarX))
-            For i = StarX + 1 To EndRX
+        With crv.CreateSubPath(Lox(FirstIndex), Loy(FirstIndex))
+            For i = FirstIndex + 1 To LastIndex
                 .AppendLineSegment(Lox(i), Loy(i))
             Next i
         End With
@@ -1184,14 +1184,14 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     ''' Same as LineGO but leaves the shape unnamed. The fill is cleared after the path is copied
     ''' in.
     ''' </summary>
-    Public Sub LineGO2(ByRef Lox() As Single, ByRef Loy() As Single, ByRef StarX As Short, ByRef EndRX As Short, ByRef COL As Short)
+    Public Sub LineGO2(ByRef Lox() As Single, ByRef Loy() As Single, ByRef FirstIndex As Short, ByRef LastIndex As Short, ByRef COL As Short)
         Dim Obj As Object
         Dim i As Integer
         Dim QQ As Object
-        QQ = DRAW.ActiveLayer.CreateLineSegment(Lox(StarX), Loy(StarX), Lox(StarX), Loy(StarX))
+        QQ = DRAW.ActiveLayer.CreateLineSegment(Lox(FirstIndex), Loy(FirstIndex), Lox(FirstIndex), Loy(FirstIndex))
         Obj = DRAW.ActiveDocument.CreateCurve
-        With Obj.CreateSubPath(Lox(StarX), Loy(StarX))
-            For i = StarX + 1 To EndRX
+        With Obj.CreateSubPath(Lox(FirstIndex), Loy(FirstIndex))
+            For i = FirstIndex + 1 To LastIndex
                 .AppendLineSegment(Lox(i), Loy(i))
             Next i
         End With
@@ -1203,50 +1203,50 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     ''' Same corner geometry as LeftRadian, but appended to crv as a subpath instead of creating a
     ''' new shape.
     ''' </summary>
-    Public Sub LeftRadianNew(ByRef Rad_X1 As Single, ByRef Rad_Y1 As Single, ByRef RadiusLong As Single, ByRef ContralSiez As Single, ByRef RL As Short, ByRef Direction As Short)
+    Public Sub LeftRadianNew(ByRef Rad_X1 As Single, ByRef Rad_Y1 As Single, ByRef RadiusLong As Single, ByRef ControlSize As Single, ByRef RL As Short, ByRef Direction As Short)
         Dim Rad_X2 As Single, Rad_Y2 As Single, Rad_X3 As Single, Rad_Y3 As Single
-        Dim ContralR As Single, ContralY As Single
+        Dim ControlX As Single, ControlY As Single
         Dim SolidX As Single, SolidY As Single
 
         If Direction = 0 Then
             SolidX = RadiusLong
             SolidY = 0
         Else
-            ContralR = 0
-            ContralY = ContralSiez
+            ControlX = 0
+            ControlY = ControlSize
             SolidX = 0
             SolidY = RadiusLong
         End If
         Select Case RL
             Case 0
                 Rad_X2 = Rad_X1
-                Rad_Y2 = Rad_Y1 + RadiusLong - ContralY
+                Rad_Y2 = Rad_Y1 + RadiusLong - ControlY
                 Rad_X3 = Rad_X1 + RadiusLong
                 Rad_Y3 = Rad_Y1 + RadiusLong
             Case 1
                 Rad_X2 = Rad_X1 + RadiusLong
-                Rad_Y2 = Rad_Y1 - ContralY
+                Rad_Y2 = Rad_Y1 - ControlY
                 Rad_X3 = Rad_X1 + RadiusLong
                 Rad_Y3 = Rad_Y1 - RadiusLong
             Case 2
                 Rad_X3 = Rad_X1 - RadiusLong
                 Rad_Y3 = Rad_Y1 - RadiusLong
-                Rad_X2 = Rad_X1 + (SolidX - ContralR)
-                Rad_Y2 = Rad_Y1 - (SolidY - ContralY)
+                Rad_X2 = Rad_X1 + (SolidX - ControlX)
+                Rad_Y2 = Rad_Y1 - (SolidY - ControlY)
             Case 3
-                Rad_X2 = Rad_X1 - RadiusLong - ContralR
-                Rad_Y2 = Rad_Y1 + ContralY
+                Rad_X2 = Rad_X1 - RadiusLong - ControlX
+                Rad_Y2 = Rad_Y1 + ControlY
                 Rad_X3 = Rad_X1 - RadiusLong
                 Rad_Y3 = Rad_Y1 + RadiusLong
             Case 4
                 Rad_X3 = Rad_X1 + RadiusLong
                 Rad_Y3 = Rad_Y1 - RadiusLong
-                Rad_X2 = Rad_X3 - ContralSiez
+                Rad_X2 = Rad_X3 - ControlSize
                 Rad_Y2 = Rad_Y3
             Case 5
                 Rad_X3 = Rad_X1 - RadiusLong
                 Rad_Y3 = Rad_Y1 - RadiusLong
-                Rad_X2 = Rad_X3 + (RadiusLong - ContralSiez)
+                Rad_X2 = Rad_X3 + (RadiusLong - ControlSize)
                 Rad_Y2 = Rad_Y3
         End Select
         ' The segment ends at (Rad_X3, Rad_Y3) and is shaped by (Rad_X2, Rad_Y2). Its other
