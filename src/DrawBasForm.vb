@@ -32,8 +32,6 @@ Public Class DrawBasForm
 #Region "關閉程式"
 
     Private Sub frmbase_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 
         My.Forms.A000_IconMain.Show()
         ' FormClosing runs on every close path, so the chosen version is saved each time.

@@ -56,8 +56,8 @@ Module DrawStar1
         Dim px(30) As Single
         Dim py(30) As Single
         Dim rr(10)
-        Dim s2, s3, s4, s5, y2, y3, y4, y5 As Single
-        Dim FL, FR, FU, FD, iL, iR, iU, iD As Short
+        Dim s2, s3, s4, y2, y3, y4 As Single
+        Dim FL, FR, FU As Short
         Dim YearSize As Single
 
         ' The ear size is SH less three ply thicknesses: SH=30 and Ply=2 give 24.
@@ -135,7 +135,6 @@ Module DrawStar1
         Dim i2 As Integer
         Dim TestNum As Double
         Dim Commpos As Integer
-        Dim ision As Integer
         Dim Commpos1 As Integer
         Dim NumStr As String
         Dim ErrMsg As String   '!/////////////////////測試
@@ -224,8 +223,8 @@ Module DrawStar1
         Dim rr(10)
         Dim x1, y1 As Single
         Dim w1, w2, w3, w4, w5, w6, w7, w8, w9, w10, w11, w12 As Single
-        Dim ff1, ff2, corner, r, rr1, k As Single
-        Dim RS1, RS2, RS3, RS4, RS5, RS6, RS7, RS8 As Short
+        Dim ff1, ff2, corner, r, rr1 As Single
+        Dim RS1, RS2 As Short
         Dim YearSize As Single
 
 
@@ -239,7 +238,6 @@ Module DrawStar1
         EarX(1) = EarX(0)
         EarY(1) = EarY(0) - SH2
 
-        k = Dezx
         ' For example, SH=20, Dezx=4 and SH2=0 give 16/16 = 1. When YearSize - SH2 equals Dezx the
         ' divisor is 0. Single division does not throw, so corner becomes infinity or NaN and is
         ' passed on to the arc calls.
@@ -425,11 +423,7 @@ Module DrawStar1
 
         Dim KX(30) As Single
         Dim KY(30) As Single
-        Dim k1, ky1 As Single
         Dim He As Single
-
-        Dim ff1, ff2, corner, r, k As Single
-        Dim RS1, RS2, RS3, RS4 As Double
 
         Dim yi As Single
         Dim kk As Integer
@@ -454,13 +448,6 @@ Module DrawStar1
         ' yi=0.75.
         If BoxHeight <= 3 Then
             yi = BoxHeight / 4
-        End If
-
-        If Typ = True Then
-            ky1 = BoxHeight + ply
-        Else
-            ky1 = BoxHeight
-
         End If
 
         ' Bearing picks the direction: 0 steps +x then -y, 1 steps -x and -y, 2 steps +x and +y,

@@ -11,8 +11,6 @@ Public Class frmBase
         ShowPicture()
     End Sub
     Private Sub frmbase_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         ' Every close path returns to the main menu and saves the chosen version, including closes
         ' through CloseMe.
         A000_IconMain.Show()

@@ -19,8 +19,6 @@ Public Class frmBase1
     ''' version is saved whichever way the form closes.
     ''' </summary>
     Private Sub frmbase_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 
         A000_IconMain.Show()
 

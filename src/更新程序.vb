@@ -137,14 +137,12 @@ Module 更新程序
 
     Public Function 取得檔案版本(ByVal FileName As String, ByRef A As Double, ByRef B As Double, ByRef c As Double, ByRef D As Double) As Boolean
         Dim Buff() As Byte
-        Dim dwKW() As Byte
-        Dim rc, dwLen As Long
+        Dim dwLen As Long
         Dim VSInfo As VS_FIXEDFILEINFO
 
 
         If Trim(FileName) = "" Then Exit Function
         ReDim Buff(1024)
-        ReDim dwKW(3)
         dwLen = apiGetFileVersionInfoSize(FileName, &H0)
 
         If dwLen = &H0 Then
@@ -152,7 +150,7 @@ Module 更新程序
             Exit Function
         End If
 
-        rc = apiGetFileVersionInfo(FileName, &H0, 1024, Buff)
+        apiGetFileVersionInfo(FileName, &H0, 1024, Buff)
 
         A = Val(Str(HIWORD(VSInfo.dwFileVersionMS)))
         B = Val(Str(LOWORD(VSInfo.dwFileVersionMS)))
@@ -161,16 +159,12 @@ Module 更新程序
 
     End Function
     Public Function HiWordA(ByVal dwValue As Long) As Long
-        Dim A As String
         ' For example, &H00050003 pads to "00050003", so HiWordA gives 5 and LoWordA gives 3.
-        A = Right("00000000" & Hex(dwValue), 8)
-        HiWordA = "&H" + Left(A, 4)
+        HiWordA = "&H" + Left(Right("00000000" & Hex(dwValue), 8), 4)
     End Function
 
     Public Function LoWordA(ByVal dwValue As Long) As Long
-        Dim A As String
-        A = Right("00000000" & Hex(dwValue), 8)
-        LoWordA = "&H" + Right(A, 4)
+        LoWordA = "&H" + Right(Right("00000000" & Hex(dwValue), 8), 4)
     End Function
 
     ''' <summary>

@@ -3,13 +3,12 @@ Imports System.Net
 Module 網路程序
     '顯示IP
     Public Function GetIPAddress() As String
-        Dim Output, IP As String
+        Dim Output As String
         Output = ""
-        IP = Net.Dns.GetHostName()
         Dim aIP As IPAddress
         ' Only the last address in the list is kept, and the result is an empty string if the list
         ' is empty.
-        For Each aIP In System.Net.Dns.GetHostEntry(IP).AddressList
+        For Each aIP In System.Net.Dns.GetHostEntry(Net.Dns.GetHostName()).AddressList
             Output = aIP.ToString
         Next
         Return Output
