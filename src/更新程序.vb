@@ -185,7 +185,7 @@ Module 更新程序
             C = 0
             D = 0
         Else
-            myVersion = Split(Replace(myFileVersion.FileVersion.ToString, ",", "."), ".", -1, CompareMethod.Text)
+            myVersion = Split(Replace(myFileVersion.FileVersion, ",", "."), ".", -1, CompareMethod.Text)
             ReDim Preserve myVersion(3)
             A = Val(myVersion(0))
             B = Val(myVersion(1))
