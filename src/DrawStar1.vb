@@ -52,16 +52,16 @@ Module DrawStar1
         DRAW.ActiveWindow.FullScreen = True
     End Sub
 
-    Public Function UpEar(ByVal x As Single, ByVal y As Single, ByVal RL As Integer, ByVal Ply As Single, ByVal Smallpiz As Single) As Object
+    Public Function UpEar(ByVal x As Single, ByVal y As Single, ByVal RL As Integer, ByVal Ply As Single, ByVal CornerSize As Single) As Object
         Dim px(30) As Single
         Dim py(30) As Single
         Dim rr(10)
         Dim s2, s3, s4, y2, y3, y4 As Single
         Dim FL, FR, FU As Short
-        Dim YearSize As Single
+        Dim EarSize As Single
 
         ' The ear size is SH less three ply thicknesses: SH=30 and Ply=2 give 24.
-        YearSize = SH - (Ply * 3)
+        EarSize = SH - (Ply * 3)
         px(3) = x
         py(3) = y
         ' Only DsLeft and dsRight draw, and they mirror each other in x. Any other RL draws
@@ -71,59 +71,59 @@ Module DrawStar1
                 s2 = px(3)
                 y2 = py(3)
                 ' Each ear is a curve, a straight edge over points 1..2, and a second curve. With
-                ' YearSize=24 and Smallpiz=4 on the left, the edge at y+24 runs from x to x-20 and
+                ' EarSize=24 and CornerSize=4 on the left, the edge at y+24 runs from x to x-20 and
                 ' the curves meet at (x-24, y+20).
-                s3 = px(3) - YearSize
+                s3 = px(3) - EarSize
                 y3 = py(3)
-                s4 = px(3) - YearSize
-                y4 = py(3) + YearSize - Smallpiz
+                s4 = px(3) - EarSize
+                y4 = py(3) + EarSize - CornerSize
                 With crv.CreateSubPath(s2, y2)
                     .AppendCurveSegment2(s4, y4, s3, y3, s4, y4)
                 End With
                 px(1) = px(3)
-                py(1) = py(3) + YearSize
-                px(2) = px(3) - (YearSize - Smallpiz)
-                py(2) = py(3) + YearSize
+                py(1) = py(3) + EarSize
+                px(2) = px(3) - (EarSize - CornerSize)
+                py(2) = py(3) + EarSize
                 FL = 1 : FR = 2 : FU = 0
                 Call LineGO1(px, py, FL, FR, FU)
-                s2 = px(3) - (YearSize - Smallpiz)
-                y2 = py(3) + YearSize
-                s3 = px(3) - YearSize
-                y3 = py(3) + YearSize
-                s4 = px(3) - YearSize
-                y4 = py(3) + YearSize - Smallpiz
+                s2 = px(3) - (EarSize - CornerSize)
+                y2 = py(3) + EarSize
+                s3 = px(3) - EarSize
+                y3 = py(3) + EarSize
+                s4 = px(3) - EarSize
+                y4 = py(3) + EarSize - CornerSize
                 With crv.CreateSubPath(s2, y2)
                     .AppendCurveSegment2(s4, y4, s3, y3, s4, y4)
                 End With
                 px(4) = px(3)
-                py(4) = py(3) + YearSize
+                py(4) = py(3) + EarSize
             Case dsRight
                 s2 = px(3)
                 y2 = py(3)
-                s3 = px(3) + YearSize
+                s3 = px(3) + EarSize
                 y3 = py(3)
-                s4 = px(3) + YearSize
-                y4 = py(3) + YearSize - Smallpiz
+                s4 = px(3) + EarSize
+                y4 = py(3) + EarSize - CornerSize
                 With crv.CreateSubPath(s2, y2)
                     .AppendCurveSegment2(s4, y4, s3, y3, s4, y4)
                 End With
                 px(1) = px(3)
-                py(1) = py(3) + YearSize
-                px(2) = px(3) + (YearSize - Smallpiz)
-                py(2) = py(3) + YearSize
+                py(1) = py(3) + EarSize
+                px(2) = px(3) + (EarSize - CornerSize)
+                py(2) = py(3) + EarSize
                 FL = 1 : FR = 2 : FU = 0
                 Call LineGO1(px, py, FL, FR, FU)
-                s2 = px(3) + (YearSize - Smallpiz)
-                y2 = py(3) + YearSize
-                s3 = px(3) + YearSize
-                y3 = py(3) + YearSize
-                s4 = px(3) + YearSize
-                y4 = py(3) + YearSize - Smallpiz
+                s2 = px(3) + (EarSize - CornerSize)
+                y2 = py(3) + EarSize
+                s3 = px(3) + EarSize
+                y3 = py(3) + EarSize
+                s4 = px(3) + EarSize
+                y4 = py(3) + EarSize - CornerSize
                 With crv.CreateSubPath(s2, y2)
                     .AppendCurveSegment2(s4, y4, s3, y3, s4, y4)
                 End With
                 px(4) = px(3)
-                py(4) = py(3) + YearSize
+                py(4) = py(3) + EarSize
         End Select
         UpEar = rr(5)
     End Function
@@ -225,10 +225,10 @@ Module DrawStar1
         Dim w1, w2, w3, w4, w5, w6, w7, w8, w9, w10, w11, w12 As Single
         Dim ff1, ff2, corner, r, rr1 As Single
         Dim RS1, RS2 As Short
-        Dim YearSize As Single
+        Dim EarSize As Single
 
 
-        YearSize = SH
+        EarSize = SH
         EarX(0) = x     '第2筆線的退刀線的起點
         EarY(0) = y
         x1 = x
@@ -238,18 +238,18 @@ Module DrawStar1
         EarX(1) = EarX(0)
         EarY(1) = EarY(0) - SH2
 
-        ' For example, SH=20, Dezx=4 and SH2=0 give 16/16 = 1. When YearSize - SH2 equals Dezx the
+        ' For example, SH=20, Dezx=4 and SH2=0 give 16/16 = 1. When EarSize - SH2 equals Dezx the
         ' divisor is 0. Single division does not throw, so corner becomes infinity or NaN and is
         ' passed on to the arc calls.
-        corner = (Dezx * Dezx) / (YearSize - SH2 - Dezx)
+        corner = (Dezx * Dezx) / (EarSize - SH2 - Dezx)
         ' Only DsLeft, dsRight and dsRightUp (2) draw. Any other RL draws nothing.
         Select Case RL
             Case dsLeft
-                w5 = w1 + (YearSize - SH2) - Dezx
+                w5 = w1 + (EarSize - SH2) - Dezx
                 w6 = w2 - Dezx
                 ff1 = w5
                 ff2 = w6
-                w7 = w1 + (YearSize - SH2)
+                w7 = w1 + (EarSize - SH2)
                 w8 = w2 - Dezx - Dezx
                 w9 = w7
                 w10 = w2 - (SW + UpCover - (Dezx * 2)) + (SH2 * 2)
@@ -257,7 +257,7 @@ Module DrawStar1
                 ' The flap reaches SW + UpCover back from the fold, shortened by 2*SH2. With
                 ' y=100, SW=50, UpCover=10 and SH2=0, this end lies at 40.
                 w4 = w2 - SW - UpCover + (SH2 * 2)
-                w11 = w1 + (YearSize - SH2) - Dezx
+                w11 = w1 + (EarSize - SH2) - Dezx
                 w12 = w2 - SW - UpCover + Dezx + (SH2 * 2)
 
                 px(1) = x1
@@ -303,14 +303,14 @@ Module DrawStar1
                 Call LineGO1(px, py, 6, 7, 0)
 
             Case dsRight
-                w5 = w1 - (YearSize - SH2 - Dezx)
+                w5 = w1 - (EarSize - SH2 - Dezx)
                 w6 = w2 - Dezx
-                EarX(2) = EarX(1) - (YearSize - SH2 - Dezx)
+                EarX(2) = EarX(1) - (EarSize - SH2 - Dezx)
                 EarY(2) = EarY(1) - Dezx
                 Call LineGO1(EarX, EarY, 0, 2, 0)
 
 
-                ff1 = w1 - (YearSize - SH2)
+                ff1 = w1 - (EarSize - SH2)
                 ff2 = w2 - Dezx - Dezx
                 r = Dezx
                 rr1 = corner
@@ -318,14 +318,14 @@ Module DrawStar1
 
                 Call LeftRadianNew(ff1, ff2, r, rr1, RS1, RS2)
 
-                w3 = w1 - (YearSize - SH2)
+                w3 = w1 - (EarSize - SH2)
                 w4 = w2 - Dezx - Dezx
 
                 w5 = w3
                 w6 = w2 - (SW + UpCover - (Dezx * 2)) + (SH2 * 2)
 
 
-                px(1) = w1 - (YearSize - SH2)
+                px(1) = w1 - (EarSize - SH2)
                 py(1) = w2 - Dezx - Dezx
                 px(2) = w3
                 py(2) = w6
@@ -343,7 +343,7 @@ Module DrawStar1
 
                 w3 = w1
                 w4 = w2 - SW - UpCover + (SH2 * 2)
-                w7 = w1 - (YearSize - SH2 - Dezx)
+                w7 = w1 - (EarSize - SH2 - Dezx)
                 w8 = w2 - SW - UpCover + Dezx + (SH2 * 2)
 
                 px(3) = w3
@@ -355,7 +355,7 @@ Module DrawStar1
                 Call LineGO1(px, py, 3, 4, 0)
 
             Case dsRightUp
-                w5 = w1 - (YearSize - SH2 - Dezx)
+                w5 = w1 - (EarSize - SH2 - Dezx)
                 w6 = w2 - Dezx
 
                 px(1) = EarX(0)
@@ -370,7 +370,7 @@ Module DrawStar1
                 Call LineGO(px, py, 1, 3, 0)
 
 
-                ff1 = w1 - (YearSize - SH2)
+                ff1 = w1 - (EarSize - SH2)
                 ff2 = w2 - Dezx - Dezx
                 r = Dezx
                 rr1 = corner
@@ -378,14 +378,14 @@ Module DrawStar1
 
                 Call LeftRadian(ff1, ff2, r, rr1, RS1, RS2)
 
-                w3 = w1 - (YearSize - SH2)
+                w3 = w1 - (EarSize - SH2)
                 w4 = w2 - Dezx - Dezx
 
                 w5 = w3
                 w6 = w2 - (SW + UpCover - (Dezx * 2)) + (SH2 * 2)
 
 
-                px(4) = w1 - (YearSize - SH2)
+                px(4) = w1 - (EarSize - SH2)
                 py(4) = w2 - Dezx - Dezx
 
 
@@ -405,7 +405,7 @@ Module DrawStar1
 
                 w3 = w1
                 w4 = w2 - SW - UpCover + (SH2 * 2)
-                w7 = w1 - (YearSize - SH2 - Dezx)
+                w7 = w1 - (EarSize - SH2 - Dezx)
                 w8 = w2 - SW - UpCover + Dezx + (SH2 * 2)
 
                 px(6) = w3
