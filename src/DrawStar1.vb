@@ -214,7 +214,7 @@ Module DrawStar1
 
     End Function
 
-    Public Function RightEar(ByVal x As Single, ByVal y As Single, ByVal RL As Integer, ByVal Dezx As Single, ByVal UpCover As Single) As Object
+    Public Function RightEar(ByVal x As Single, ByVal y As Single, ByVal RL As Integer, ByVal CornerRadius As Single, ByVal UpCover As Single) As Object
 
         Dim px(30) As Single
         Dim py(30) As Single
@@ -238,27 +238,27 @@ Module DrawStar1
         EarX(1) = EarX(0)
         EarY(1) = EarY(0) - SH2
 
-        ' For example, SH=20, Dezx=4 and SH2=0 give 16/16 = 1. When EarSize - SH2 equals Dezx the
+        ' For example, SH=20, CornerRadius=4 and SH2=0 give 16/16 = 1. When EarSize - SH2 equals CornerRadius the
         ' divisor is 0. Single division does not throw, so corner becomes infinity or NaN and is
         ' passed on to the arc calls.
-        corner = (Dezx * Dezx) / (EarSize - SH2 - Dezx)
+        corner = (CornerRadius * CornerRadius) / (EarSize - SH2 - CornerRadius)
         ' Only DsLeft, dsRight and dsRightUp (2) draw. Any other RL draws nothing.
         Select Case RL
             Case dsLeft
-                w5 = w1 + (EarSize - SH2) - Dezx
-                w6 = w2 - Dezx
+                w5 = w1 + (EarSize - SH2) - CornerRadius
+                w6 = w2 - CornerRadius
                 ff1 = w5
                 ff2 = w6
                 w7 = w1 + (EarSize - SH2)
-                w8 = w2 - Dezx - Dezx
+                w8 = w2 - CornerRadius - CornerRadius
                 w9 = w7
-                w10 = w2 - (SW + UpCover - (Dezx * 2)) + (SH2 * 2)
+                w10 = w2 - (SW + UpCover - (CornerRadius * 2)) + (SH2 * 2)
                 w3 = w1
                 ' The flap reaches SW + UpCover back from the fold, shortened by 2*SH2. With
                 ' y=100, SW=50, UpCover=10 and SH2=0, this end lies at 40.
                 w4 = w2 - SW - UpCover + (SH2 * 2)
-                w11 = w1 + (EarSize - SH2) - Dezx
-                w12 = w2 - SW - UpCover + Dezx + (SH2 * 2)
+                w11 = w1 + (EarSize - SH2) - CornerRadius
+                w12 = w2 - SW - UpCover + CornerRadius + (SH2 * 2)
 
                 px(1) = x1
                 py(1) = y1
@@ -271,7 +271,7 @@ Module DrawStar1
 
                 Call LineGO1(px, py, 1, 3, 0)
 
-                r = Dezx
+                r = CornerRadius
                 rr1 = corner
                 RS1 = 1   '0~3依不同象限來決定
                 RS2 = 1
@@ -288,7 +288,7 @@ Module DrawStar1
 
                 ff1 = w9
                 ff2 = w10
-                r = Dezx
+                r = CornerRadius
                 rr1 = corner
                 RS1 = 2   '0~3依不同象限來決定
                 RS2 = 1
@@ -303,38 +303,38 @@ Module DrawStar1
                 Call LineGO1(px, py, 6, 7, 0)
 
             Case dsRight
-                w5 = w1 - (EarSize - SH2 - Dezx)
-                w6 = w2 - Dezx
-                EarX(2) = EarX(1) - (EarSize - SH2 - Dezx)
-                EarY(2) = EarY(1) - Dezx
+                w5 = w1 - (EarSize - SH2 - CornerRadius)
+                w6 = w2 - CornerRadius
+                EarX(2) = EarX(1) - (EarSize - SH2 - CornerRadius)
+                EarY(2) = EarY(1) - CornerRadius
                 Call LineGO1(EarX, EarY, 0, 2, 0)
 
 
                 ff1 = w1 - (EarSize - SH2)
-                ff2 = w2 - Dezx - Dezx
-                r = Dezx
+                ff2 = w2 - CornerRadius - CornerRadius
+                r = CornerRadius
                 rr1 = corner
                 RS1 = 0 : RS2 = 1
 
                 Call LeftRadianNew(ff1, ff2, r, rr1, RS1, RS2)
 
                 w3 = w1 - (EarSize - SH2)
-                w4 = w2 - Dezx - Dezx
+                w4 = w2 - CornerRadius - CornerRadius
 
                 w5 = w3
-                w6 = w2 - (SW + UpCover - (Dezx * 2)) + (SH2 * 2)
+                w6 = w2 - (SW + UpCover - (CornerRadius * 2)) + (SH2 * 2)
 
 
                 px(1) = w1 - (EarSize - SH2)
-                py(1) = w2 - Dezx - Dezx
+                py(1) = w2 - CornerRadius - CornerRadius
                 px(2) = w3
                 py(2) = w6
 
                 Call LineGO1(px, py, 1, 2, 0)
 
-                ff1 = w5 + Dezx
-                ff2 = w6 - Dezx
-                r = Dezx
+                ff1 = w5 + CornerRadius
+                ff2 = w6 - CornerRadius
+                r = CornerRadius
                 rr1 = corner
                 RS1 = 3   '0~3依不同象限來決定
                 RS2 = 1
@@ -343,8 +343,8 @@ Module DrawStar1
 
                 w3 = w1
                 w4 = w2 - SW - UpCover + (SH2 * 2)
-                w7 = w1 - (EarSize - SH2 - Dezx)
-                w8 = w2 - SW - UpCover + Dezx + (SH2 * 2)
+                w7 = w1 - (EarSize - SH2 - CornerRadius)
+                w8 = w2 - SW - UpCover + CornerRadius + (SH2 * 2)
 
                 px(3) = w3
                 py(3) = w4
@@ -355,8 +355,8 @@ Module DrawStar1
                 Call LineGO1(px, py, 3, 4, 0)
 
             Case dsRightUp
-                w5 = w1 - (EarSize - SH2 - Dezx)
-                w6 = w2 - Dezx
+                w5 = w1 - (EarSize - SH2 - CornerRadius)
+                w6 = w2 - CornerRadius
 
                 px(1) = EarX(0)
                 py(1) = EarY(0)
@@ -371,22 +371,22 @@ Module DrawStar1
 
 
                 ff1 = w1 - (EarSize - SH2)
-                ff2 = w2 - Dezx - Dezx
-                r = Dezx
+                ff2 = w2 - CornerRadius - CornerRadius
+                r = CornerRadius
                 rr1 = corner
                 RS1 = 0 : RS2 = 1
 
                 Call LeftRadian(ff1, ff2, r, rr1, RS1, RS2)
 
                 w3 = w1 - (EarSize - SH2)
-                w4 = w2 - Dezx - Dezx
+                w4 = w2 - CornerRadius - CornerRadius
 
                 w5 = w3
-                w6 = w2 - (SW + UpCover - (Dezx * 2)) + (SH2 * 2)
+                w6 = w2 - (SW + UpCover - (CornerRadius * 2)) + (SH2 * 2)
 
 
                 px(4) = w1 - (EarSize - SH2)
-                py(4) = w2 - Dezx - Dezx
+                py(4) = w2 - CornerRadius - CornerRadius
 
 
                 px(5) = w3
@@ -394,9 +394,9 @@ Module DrawStar1
 
                 Call LineGO(px, py, 4, 5, 0)
 
-                ff1 = w5 + Dezx
-                ff2 = w6 - Dezx
-                r = Dezx
+                ff1 = w5 + CornerRadius
+                ff2 = w6 - CornerRadius
+                r = CornerRadius
                 rr1 = corner
                 RS1 = 3   '0~3依不同象限來決定
                 RS2 = 1
@@ -405,8 +405,8 @@ Module DrawStar1
 
                 w3 = w1
                 w4 = w2 - SW - UpCover + (SH2 * 2)
-                w7 = w1 - (EarSize - SH2 - Dezx)
-                w8 = w2 - SW - UpCover + Dezx + (SH2 * 2)
+                w7 = w1 - (EarSize - SH2 - CornerRadius)
+                w8 = w2 - SW - UpCover + CornerRadius + (SH2 * 2)
 
                 px(6) = w3
                 py(6) = w4
