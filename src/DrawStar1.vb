@@ -535,11 +535,11 @@ Module DrawStar1
     End Sub
 
     Public Function PrevInstance() As Boolean
-        Dim xX As Process()
-        xX = System.Diagnostics.Process.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess().ProcessName)
+        Dim Copies As Process()
+        Copies = System.Diagnostics.Process.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess().ProcessName)
         ' The list includes this process itself, so a single entry (UBound 0) means no other copy
         ' is running. The array is never empty while this code runs.
-        If UBound(xX) > 0 Then
+        If UBound(Copies) > 0 Then
             Return True
         Else
             Return False
