@@ -71,10 +71,8 @@ End Sub
 
 
 Sub 插底糊底盒()
-    Dim GroupObj As Object
     Dim Start_X As Single
     Dim Start_Y As Single
-    Dim arrItem(10) As Object
     ' Inputs are in millimetres and are divided by 10 into drawing units; the size label below
     ' multiplies back by 10. Val reads non-numeric or empty text as 0, so a blank field gives a
     ' zero dimension rather than an error.
@@ -286,7 +284,7 @@ Sub 插底糊底盒()
     ' and the next helper overwrites them. Each result is copied into its own KLineX slot straight
     ' after the call. Slots 1–4 hold the lid, 10–11 and 12–13 the ears, 5–8 the tongue and 15–18
     ' the bottom. k線 reads these slots.
-    arrItem(1) = UP_lid1(Ax(1), Ay(1), SW, SL, InsertSize, ToungWid, 0, DrawStar1.Kline_X, DrawStar1.Kline_Y)
+    Call UP_lid1(Ax(1), Ay(1), SW, SL, InsertSize, ToungWid, 0, DrawStar1.Kline_X, DrawStar1.Kline_Y)
 
     If TongBuckChkBox.Checked = True Then
         KLineX(1) = DrawStar1.Kline_X(1)
@@ -373,7 +371,7 @@ Sub 插底糊底盒()
 
         ' Slots 15–18 are drawn by k線 only when RadioButton6 is checked, which is exactly when
         ' this branch runs.
-        arrItem(6) = Sdicdown(Ax(57), Ay(57), 0, SH, SL, SW, A_Size, Me)
+        Call Sdicdown(Ax(57), Ay(57), 0, SH, SL, SW, A_Size, Me)
 
         KLineX(15) = DrawStar1.Kline_X(1)
         KLINEY(15) = DrawStar1.Kline_Y(1)
@@ -405,7 +403,7 @@ Sub 插底糊底盒()
 
     '新線段群組
     DRAW.ActiveDocument.CreateSelection(DRAW.ActivePage.Layers(My.Resources.尺寸台紙).SelectableShapes("Dstr_Boxk_Line"), DRAW.ActivePage.Layers(My.Resources.尺寸台紙).SelectableShapes("Dstr_BoxTM_Line"))
-    GroupObj = DRAW.ActiveSelection.Group
+    DRAW.ActiveSelection.Group()
 
 '選取印刷
     With DRAW.ActivePage
@@ -534,15 +532,8 @@ Sub 裁切線()
     End If
 End Sub
 Sub 製稿圖層()
-    Dim newY As Single
     If Chk_Buld_A.Checked = True Then
         DRAW.ActivePage.Layers(My.Resources.製稿圖層).Activate()
-
-        If TongBuckChkBox.Checked = True Then
-            newY = 1
-        Else
-            newY = 0.5
-        End If
 
         ' Each LineGOB call traces a closed polygon whose last point repeats its first. It is
         ' offset 0.5 or 1 outside the fold lines.
@@ -668,7 +659,6 @@ Sub 導線()
 End Sub
 Sub k線()
 
-    Dim arrItem(15) As Object
 
     Crv = DRAW.ActiveDocument.CreateCurve
 
