@@ -41,7 +41,6 @@ Public Class BA022_Frm_方形中摺盒
         Dim bgX As Single, bgY As Single
 
         Dim 天Y As Single, lineX As Single
-        Dim edgeTick As Single = 1.5
 
         PLY = 0.2
 

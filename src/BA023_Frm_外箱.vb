@@ -147,9 +147,6 @@ Public Class BA023_Frm_外箱
             PaperDep = Val(Tex_PaperDepthA.Text) / 10
         End If
         InsertSize = 零件.取得糊邊尺寸(DrawStar1.sh)
-        Dim K_Line1(10) As Single
-        Dim K_Line2(10) As Single
-        Dim rds As Single = 0.8
         '匡列面向****************************************************
         If RadioA1.Checked Then
             H1 = DrawStar1.Sw / 2
