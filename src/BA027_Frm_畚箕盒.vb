@@ -73,11 +73,6 @@ Public Class BA027_Frm_畚箕盒
         SD = Val(TxtSD.Text) / 10
         Ply = 0.1
 
-        Dim V As Single
-        Dim X(10) As Single
-        Dim Y(10) As Single
-
-        V = 0.8
         ' When no option is checked, A_Size and B_Size keep whatever they already held.
         If RadioButtonA1A.Checked = True Then
             A_Size = 0
@@ -172,7 +167,6 @@ Public Class BA027_Frm_畚箕盒
         Dim AY(10) As Single
         Dim ST As Single  '切線
         Dim SC As Single  '圓
-        Dim SubPath As Object
         ST = H / 4
         SC = PaperDep / 2
         Select Case RL
@@ -187,11 +181,9 @@ Public Class BA027_Frm_畚箕盒
                 AY(3) = AY(2)
                 LineGO1(AX, AY, 0, 1, 0)
                 With crv
-                    SubPath = .CreateSubPath(AX(1), AY(1))
                     ' The first control point lies straight below the start, so the corner leaves
                     ' the vertical edge without a kink.
-                    SubPath.AppendCurveSegment2(AX(2), AY(2), AX(1), AY(1) - ST, AX(2), AY(2))
-                    SubPath = Nothing
+                    .CreateSubPath(AX(1), AY(1)).AppendCurveSegment2(AX(2), AY(2), AX(1), AY(1) - ST, AX(2), AY(2))
                     LineGO1(AX, AY, 2, 3, 0)
                 End With
             Case 1
@@ -205,9 +197,7 @@ Public Class BA027_Frm_畚箕盒
                 AY(3) = AY(2)
                 LineGO1(AX, AY, 0, 1, 0)
                 With crv
-                    SubPath = .CreateSubPath(AX(1), AY(1))
-                    SubPath.AppendCurveSegment2(AX(2), AY(2), AX(1), AY(1) - ST, AX(2), AY(2))
-                    SubPath = Nothing
+                    .CreateSubPath(AX(1), AY(1)).AppendCurveSegment2(AX(2), AY(2), AX(1), AY(1) - ST, AX(2), AY(2))
                     LineGO1(AX, AY, 2, 3, 0)
                 End With
         End Select
