@@ -176,7 +176,6 @@ Public Class BA028_Frm_本稽盒2
         Dim AX(10) As Single
         Dim AY(10) As Single
         Dim Hsize As Single
-        Dim SubPath As Object
         ' The corner radius is H/4 and the straight drop is D - H/4, so the rounded corner fits
         ' only while D is at least H/4. Example: H 5 and D 3 give a radius of 1.25 and a drop of
         ' 1.75, and the bottom edge ends at Y - D.
@@ -198,11 +197,9 @@ Public Class BA028_Frm_本稽盒2
 
                 Call LineGO1(AX, AY, 0, 2, 0)
 
-                SubPath = crv.CreateSubPath(AX(2), AY(2))
-                SubPath.AppendCurveSegment2(AX(3), AY(3), _
+                crv.CreateSubPath(AX(2), AY(2)).AppendCurveSegment2(AX(3), AY(3), _
                                             AX(2), AY(2) - Hsize, _
                                             AX(3), AY(3))
-                SubPath = Nothing
 
                 Call LineGO1(AX, AY, 3, 4, 0)
 
@@ -220,11 +217,9 @@ Public Class BA028_Frm_本稽盒2
 
                 Call LineGO1(AX, AY, 0, 2, 0)
 
-                SubPath = crv.CreateSubPath(AX(2), AY(2))
-                SubPath.AppendCurveSegment2(AX(3), AY(3), _
+                crv.CreateSubPath(AX(2), AY(2)).AppendCurveSegment2(AX(3), AY(3), _
                                             AX(2), AY(2) - Hsize, _
                                             AX(3), AY(3))
-                SubPath = Nothing
 
                 Call LineGO1(AX, AY, 3, 4, 0)
 
@@ -342,39 +337,26 @@ Public Class BA028_Frm_本稽盒2
     End Sub
 
     Public Sub 導線()
-        Dim mvp As Single
 
 
         ' These guides mark the folds and the 0.5 artwork margin around them.
-        mvp = AX(0) - 0.5
-        Call GuideLine(mvp, 1)
+        Call GuideLine(AX(0) - 0.5, 1)
         Call GuideLine(AX(0), 1)
-        mvp = AX(0) + SH - 0.5
-        Call GuideLine(mvp, 1)
-        mvp = (AX(0) + SH)
-        Call GuideLine(mvp, 1)
-        mvp = (AX(0) + SH + SW)
-        Call GuideLine(mvp, 1)
-        mvp = AX(0) + SH + SW + 0.5
-        Call GuideLine(mvp, 1)
-        mvp = AX(0) + SH + SW + SH
-        Call GuideLine(mvp, 1)
-        mvp = AX(0) + SH + SW + SH + 0.5
-        Call GuideLine(mvp, 1)
+        Call GuideLine(AX(0) + SH - 0.5, 1)
+        Call GuideLine(AX(0) + SH, 1)
+        Call GuideLine(AX(0) + SH + SW, 1)
+        Call GuideLine(AX(0) + SH + SW + 0.5, 1)
+        Call GuideLine(AX(0) + SH + SW + SH, 1)
+        Call GuideLine(AX(0) + SH + SW + SH + 0.5, 1)
 
         '====================垂直線
         Call GuideLine(AY(0), 0)
-        mvp = AY(0) + 0.5
-        Call GuideLine(mvp, 0)
-        mvp = (AY(0) + SH)
-        Call GuideLine(mvp, 0)
-        mvp = AY(0) + SH + 0.5
-        Call GuideLine(mvp, 0)
+        Call GuideLine(AY(0) + 0.5, 0)
+        Call GuideLine(AY(0) + SH, 0)
+        Call GuideLine(AY(0) + SH + 0.5, 0)
 
-        mvp = ((AY(0)) - SD)
-        Call GuideLine(mvp, 0)
-        mvp = AY(0) - SD - 0.5
-        Call GuideLine(mvp, 0)
+        Call GuideLine(AY(0) - SD, 0)
+        Call GuideLine(AY(0) - SD - 0.5, 0)
     End Sub
 
     Private Sub 三角盒frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
