@@ -132,11 +132,11 @@ Public Class BA027_Frm_畚箕盒
         ' fresh here, and SX takes the finished curve afterwards.
         crv = DRAW.ActiveDocument.CreateCurve
         SX = DRAW.ActiveLayer.CreateLineSegment(AX(0), AY(0), AX(0), AY(0))
-        左右側邊(AX(0), AY(0), SW, SD, SH, B_Size, 0)
+        左右側邊(AX(0), AY(0), SW, SD, SH, B_Size, DsLeft)
         BoxEarNew3(AX(0), AY(0), NW, SH, A_Size, B_Size, 0, 1)
         LineGO1(AX, AY, 4, 7, 0)
         BoxEarNew3(AX(8), AY(8), NW, SH, A_Size, B_Size, 1, 1)
-        左右側邊(AX(9), AY(9), SW, SD, SH, B_Size, 1)
+        左右側邊(AX(9), AY(9), SW, SD, SH, B_Size, dsRight)
         LineGO1(AX, AY, 10, 11, 0)
 
         SX.Curve.CopyAssign(crv)
@@ -170,7 +170,7 @@ Public Class BA027_Frm_畚箕盒
         ST = H / 4
         SC = PaperDep / 2
         Select Case RL
-            Case 0
+            Case DsLeft
                 AX(0) = X
                 AY(0) = Y - SC
                 AX(1) = AX(0)
@@ -186,7 +186,7 @@ Public Class BA027_Frm_畚箕盒
                     .CreateSubPath(AX(1), AY(1)).AppendCurveSegment2(AX(2), AY(2), AX(1), AY(1) - ST, AX(2), AY(2))
                     LineGO1(AX, AY, 2, 3, 0)
                 End With
-            Case 1
+            Case dsRight
                 AX(0) = X
                 AY(0) = Y - SC
                 AX(1) = AX(0)

@@ -132,14 +132,14 @@ Public Class BA028_Frm_本稽盒2
         ' segment must be appended to crv before that call.
         SX = DRAW.ActiveLayer.CreateLineSegment _
              (AX(0), AY(0), AX(0), AY(0))  '建構四個基準點(繪圖時自由參考)
-        左右側邊(AX(0) + SH, AY(0), SW, SD, SH, DrawStar1.B_Size, 0)
+        左右側邊(AX(0) + SH, AY(0), SW, SD, SH, DrawStar1.B_Size, DsLeft)
 
         零件.BoxEarNew4(AX(0) + SH, AY(0) + SH, JGH0, SH, DrawStar1.A_Size, DrawStar1.B_Size, 3, 1)
 
         Call LineGO1(AX, AY, 4, 5, 0)
 
         零件.BoxEarNew4(AX(8) - SH, AY(8) + SH, JGH0, SH, DrawStar1.A_Size, DrawStar1.B_Size, 1, 1)
-        左右側邊((AX(9) - SH), AY(9), SW, SD, SH, DrawStar1.B_Size, 1)
+        左右側邊((AX(9) - SH), AY(9), SW, SD, SH, DrawStar1.B_Size, dsRight)
 
         Call LineGO1(AX, AY, 10, 11, 0)
 
@@ -181,7 +181,7 @@ Public Class BA028_Frm_本稽盒2
         ' 1.75, and the bottom edge ends at Y - D.
         Hsize = H / 4
         Select Case RL
-            Case 0
+            Case DsLeft
                 AX(0) = X           'AX(0) = 1
                 AY(0) = Y
                 ' This steps out by SH but returns by H, so the path ends back at X only when H
@@ -203,7 +203,7 @@ Public Class BA028_Frm_本稽盒2
 
                 Call LineGO1(AX, AY, 3, 4, 0)
 
-            Case 1
+            Case dsRight
                 AX(0) = X           'AX(0) = 1
                 AY(0) = Y
                 AX(1) = AX(0) + SH
