@@ -80,15 +80,15 @@ Sub 插底糊底盒()
     SL = Val(TextBox2.Text) / 10
     SH = Val(TextBox3.Text) / 10
 
-    Dim ToungHi As Single
-    Dim ToungWid As Single
+    Dim TongueHi As Single
+    Dim TongueWid As Single
 
     If TongBuckChkBox.Checked = True Then
-        ToungWid = Val(TextBox6.Text) / 10
-        ToungHi = Val(TextBox5.Text) / 10
+        TongueWid = Val(TextBox6.Text) / 10
+        TongueHi = Val(TextBox5.Text) / 10
     Else
-        ToungWid = 0
-        ToungHi = 0
+        TongueWid = 0
+        TongueHi = 0
     End If
 
     ' If none of these is checked, A_Size and B_Size are not assigned here and keep their earlier
@@ -284,7 +284,7 @@ Sub 插底糊底盒()
     ' and the next helper overwrites them. Each result is copied into its own KLineX slot straight
     ' after the call. Slots 1–4 hold the lid, 10–11 and 12–13 the ears, 5–8 the tongue and 15–18
     ' the bottom. k線 reads these slots.
-    Call UP_lid1(Ax(1), Ay(1), SW, SL, InsertSize, ToungWid, 0, DrawStar1.Kline_X, DrawStar1.Kline_Y)
+    Call UP_lid1(Ax(1), Ay(1), SW, SL, InsertSize, TongueWid, 0, DrawStar1.Kline_X, DrawStar1.Kline_Y)
 
     If TongBuckChkBox.Checked = True Then
         KLineX(1) = DrawStar1.Kline_X(1)
@@ -317,7 +317,7 @@ Sub 插底糊底盒()
 
 
     If TongBuckChkBox.Checked = True Then
-        Call TonugLine1(Ax(13), Ay(13), SW, ToungHi, ToungWid, 1, "up") '勾插舌
+        Call TonugLine1(Ax(13), Ay(13), SW, TongueHi, TongueWid, 1, "up") '勾插舌
         KLineX(5) = DrawStar1.Kline_X(1)
         KLINEY(5) = DrawStar1.Kline_Y(1)
         KLineX(6) = DrawStar1.Kline_X(2)
@@ -426,29 +426,29 @@ End Sub
 Sub 尺寸標示()
     If Chk_Dimension_A.Checked = True Then
         DRAW.ActivePage.Layers(My.Resources.尺寸標示).Activate()
-        Dim W1, H2, H4, H5, YY As Single
+        Dim X1, X2, H4, Y1, YY As Single
         ' Horizontal dimensions are offset by half the page height. YY is then reused below for
         ' half the page width.
         YY = Heig_Size / 2
-        W1 = Ax(2)
-        H5 = Ay(2)
-        H2 = Ax(0)
-        Call SizelineW1(W1, H5, H2, YY + 1, 0)
+        X1 = Ax(2)
+        Y1 = Ay(2)
+        X2 = Ax(0)
+        Call SizelineW1(X1, Y1, X2, YY + 1, 0)
 
-        W1 = Ax(7)
-        H5 = Ay(7)
-        H2 = Ax(13)
-        Call SizelineW1(W1, H5, H2, YY + 1, 0)
+        X1 = Ax(7)
+        Y1 = Ay(7)
+        X2 = Ax(13)
+        Call SizelineW1(X1, Y1, X2, YY + 1, 0)
 
-        W1 = Ax(13)
-        H5 = Ay(13)
-        H2 = Ax(14)
-        Call SizelineW1(W1, H5, H2, YY + 1, 0)
+        X1 = Ax(13)
+        Y1 = Ay(13)
+        X2 = Ax(14)
+        Call SizelineW1(X1, Y1, X2, YY + 1, 0)
 
-        W1 = Ax(14)
-        H5 = Ay(14)
-        H2 = Ax(20)
-        Call SizelineW1(W1, H5, H2, YY + 1, 0)
+        X1 = Ax(14)
+        Y1 = Ay(14)
+        X2 = Ax(20)
+        Call SizelineW1(X1, Y1, X2, YY + 1, 0)
 
 
         If PastLeftCheck.Checked = True Then
@@ -459,7 +459,7 @@ Sub 尺寸標示()
         YY = Wid_Size / 2
 
         '左邊標示:1
-        Call SizelineH1(Ay(4), Ax(4), Ay(2), -YY + H4, W1 - YY + 1, 0)
+        Call SizelineH1(Ay(4), Ax(4), Ay(2), -YY + H4, X1 - YY + 1, 0)
         Call SizelineH1(Ay(2), Ax(2), Ay(1), -YY + H4, 0, 0)
         Call SizelineH1(Ay(1), Ax(1), Ay(57), -YY + H4, 0, 0)
         Call SizelineH1(Ay(57), Ax(57), Ay(55), -YY + H4, 0, 0)
