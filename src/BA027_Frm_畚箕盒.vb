@@ -338,7 +338,7 @@ Public Class BA027_Frm_畚箕盒
         GuideLine(AY(0) - SD - 0.5, 0)
     End Sub
 
-    Private Sub 三角盒frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub 畚箕盒frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = My.Resources.畚箕盒I
         Me.PictureBox1.Image = My.Resources.PIC_畚箕盒平面圖
     End Sub

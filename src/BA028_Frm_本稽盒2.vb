@@ -359,7 +359,7 @@ Public Class BA028_Frm_本稽盒2
         Call GuideLine(AY(0) - SD - 0.5, 0)
     End Sub
 
-    Private Sub 三角盒frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub 本稽盒2frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = My.Resources.畚箕盒II
         PictureBox1.Image = My.Resources.PIC_畚箕盒平面圖型2
     End Sub
@@ -369,20 +369,20 @@ Public Class BA028_Frm_本稽盒2
     End Sub
 
     Public Sub 標示尺寸()
-        Dim jg_h As Single
-        Dim jg_w As Single
+        Dim heig_size_Half As Single
+        Dim wid_size_Half As Single
         ' Dimension offsets come from half the page size, so they move with the box size.
-        jg_h = heig_size / 2
-        jg_w = wid_size / 2
+        heig_size_Half = heig_size / 2
+        wid_size_Half = wid_size / 2
         Dim tmp_obj As Object
         If Chk_Dimension_A.Checked = True Then
             DRAW.ActivePage.Layers(My.Resources.尺寸標示).Activate
-            SizelineW1((AX(0)), (AY(0)), AX(0) + SH, jg_h + 1, 0)
-            SizelineW1(AX(0) + SH, AY(0) + SH, AX(0) + SH + SW, jg_h + 1, 0)
-            SizelineW1(AX(0) + SH + SW, AY(0) + SH, AX(0) + SH + SW + SH, jg_h + 1, 0)
+            SizelineW1((AX(0)), (AY(0)), AX(0) + SH, heig_size_Half + 1, 0)
+            SizelineW1(AX(0) + SH, AY(0) + SH, AX(0) + SH + SW, heig_size_Half + 1, 0)
+            SizelineW1(AX(0) + SH + SW, AY(0) + SH, AX(0) + SH + SW + SH, heig_size_Half + 1, 0)
 
-            SizelineH1((AY(0)), AX(0) + SW + SH, AY(0) + SH, jg_w + 2, 0, 0)
-            SizelineH1((AY(0)), AX(0) + SW + SH + SH, ((AY(0))) - SD, jg_w + 2, 0, 0)
+            SizelineH1((AY(0)), AX(0) + SW + SH, AY(0) + SH, wid_size_Half + 2, 0, 0)
+            SizelineH1((AY(0)), AX(0) + SW + SH + SH, ((AY(0))) - SD, wid_size_Half + 2, 0, 0)
 
             ' The dimensions are drawn first, then their layer is locked, hidden and set
             ' non-printable.
