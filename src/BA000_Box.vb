@@ -39,22 +39,22 @@ Public Class BA000_Box
 
     Private Sub BA000_Box_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '--------------------刀模顏色----------------------
-        DrawStar1.KnifeC = Val(GetEnlyinf("Knife_C", "DrawStarSet", 0))
-        DrawStar1.KnifeM = Val(GetEnlyinf("Knife_M", "DrawStarSet", 0))
-        DrawStar1.KnifeY = Val(GetEnlyinf("Knife_Y", "DrawStarSet", 0))
-        DrawStar1.KnifeK = Val(GetEnlyinf("Knife_K", "DrawStarSet", 0))
-        DrawStar1.KnifeWidth = Val(GetEnlyinf("Knife_LineWidth", "DrawStarSet", 0))
+        DrawStar1.KnifeC = Val(GetSavedSetting("Knife_C", "DrawStarSet", 0))
+        DrawStar1.KnifeM = Val(GetSavedSetting("Knife_M", "DrawStarSet", 0))
+        DrawStar1.KnifeY = Val(GetSavedSetting("Knife_Y", "DrawStarSet", 0))
+        DrawStar1.KnifeK = Val(GetSavedSetting("Knife_K", "DrawStarSet", 0))
+        DrawStar1.KnifeWidth = Val(GetSavedSetting("Knife_LineWidth", "DrawStarSet", 0))
         If DrawStar1.KnifeWidth = 0 Then DrawStar1.KnifeWidth = 0.2
         If DrawStar1.KnifeC = 0 And DrawStar1.KnifeM = 0 And DrawStar1.KnifeY = 0 And DrawStar1.KnifeK = 0 Then
             DrawStar1.KnifeY = 100
             DrawStar1.KnifeC = 100
         End If
         '-------------------------------輔助線色彩-----------------------
-        DrawStar1.KlineC = Val(GetEnlyinf("Kline_C", "DrawStarSet", 0))
-        DrawStar1.KlineM = Val(GetEnlyinf("Kline_M", "DrawStarSet", 0))
-        DrawStar1.KlineY = Val(GetEnlyinf("Kline_Y", "DrawStarSet", 0))
-        DrawStar1.KlineK = Val(GetEnlyinf("Kline_K", "DrawStarSet", 0))
-        DrawStar1.KlineWidth = Val(GetEnlyinf("Line_LineWidth", "DrawStarSet", 0))
+        DrawStar1.KlineC = Val(GetSavedSetting("Kline_C", "DrawStarSet", 0))
+        DrawStar1.KlineM = Val(GetSavedSetting("Kline_M", "DrawStarSet", 0))
+        DrawStar1.KlineY = Val(GetSavedSetting("Kline_Y", "DrawStarSet", 0))
+        DrawStar1.KlineK = Val(GetSavedSetting("Kline_K", "DrawStarSet", 0))
+        DrawStar1.KlineWidth = Val(GetSavedSetting("Line_LineWidth", "DrawStarSet", 0))
         If DrawStar1.KlineWidth = 0 Then DrawStar1.KlineWidth = 0.2
         If DrawStar1.KlineC = 0 And DrawStar1.KlineM = 0 And DrawStar1.KlineY = 0 And DrawStar1.KlineK = 0 Then
             DrawStar1.KlineK = 100

@@ -224,19 +224,19 @@ Public Class BA001_信封
         '讀取刀模(Cyan)
         ' Val turns a missing or non-numeric value into 0. A cutting-line colour of all zeros is
         ' handled after the width is read.
-        DrawStar1.KnifeC = Val(GetEnlyinf("Knife_C", "DrawStarSet", 0))
+        DrawStar1.KnifeC = Val(GetSavedSetting("Knife_C", "DrawStarSet", 0))
 
         '讀取刀模(Manegent)
-        DrawStar1.KnifeM = Val(GetEnlyinf("Knife_M", "DrawStarSet", 0))
+        DrawStar1.KnifeM = Val(GetSavedSetting("Knife_M", "DrawStarSet", 0))
 
         '讀取刀模(Yellow)
-        DrawStar1.KnifeY = Val(GetEnlyinf("Knife_Y", "DrawStarSet", 0))
+        DrawStar1.KnifeY = Val(GetSavedSetting("Knife_Y", "DrawStarSet", 0))
 
         '讀取刀模(Key)
-        DrawStar1.KnifeK = Val(GetEnlyinf("Knife_K", "DrawStarSet", 0))
+        DrawStar1.KnifeK = Val(GetSavedSetting("Knife_K", "DrawStarSet", 0))
 
         '讀取刀模(線寬)
-        DrawStar1.KnifeWidth = Val(GetEnlyinf("Knife_LineWidth", "DrawStarSet", 0))
+        DrawStar1.KnifeWidth = Val(GetSavedSetting("Knife_LineWidth", "DrawStarSet", 0))
         ' Only a width of exactly 0 is replaced. For example, a missing Knife_LineWidth gives 0.2,
         ' and a negative value is kept as read.
         If DrawStar1.KnifeWidth = 0 Then DrawStar1.KnifeWidth = 0.2
@@ -247,19 +247,19 @@ Public Class BA001_信封
         End If
 
         '讀取摺線(Cyan)
-        DrawStar1.KlineC = Val(GetEnlyinf("Kline_C", "DrawStarSet", 0))
+        DrawStar1.KlineC = Val(GetSavedSetting("Kline_C", "DrawStarSet", 0))
 
         '讀取摺線(Manegent)
-        DrawStar1.KlineM = Val(GetEnlyinf("Kline_M", "DrawStarSet", 0))
+        DrawStar1.KlineM = Val(GetSavedSetting("Kline_M", "DrawStarSet", 0))
 
         '讀取摺線(Yellow)
-        DrawStar1.KlineY = Val(GetEnlyinf("Kline_Y", "DrawStarSet", 0))
+        DrawStar1.KlineY = Val(GetSavedSetting("Kline_Y", "DrawStarSet", 0))
 
         '讀取摺線(Key)
-        DrawStar1.KlineK = Val(GetEnlyinf("Kline_K", "DrawStarSet", 0))
+        DrawStar1.KlineK = Val(GetSavedSetting("Kline_K", "DrawStarSet", 0))
 
         '讀取摺線(線寬)
-        DrawStar1.KlineWidth = Val(GetEnlyinf("Line_LineWidth", "DrawStarSet", 0))
+        DrawStar1.KlineWidth = Val(GetSavedSetting("Line_LineWidth", "DrawStarSet", 0))
         ' A fold-line width of 0 falls back to 0.2, the same as the cutting line.
         If DrawStar1.KlineWidth = 0 Then DrawStar1.KlineWidth = 0.2
         ' When all four fold-line CMYK values are 0, the colour becomes pure K=100, which differs

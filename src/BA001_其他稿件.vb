@@ -214,11 +214,11 @@ Public Class BA001_其他稿件
     Private Sub StarUp_frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Knife  
-        DrawStar1.KnifeC = Val(GetEnlyinf("Knife_C", "DrawStarSet", 0))
-        DrawStar1.KnifeM = Val(GetEnlyinf("Knife_M", "DrawStarSet", 0))
-        DrawStar1.KnifeY = Val(GetEnlyinf("Knife_Y", "DrawStarSet", 0))
-        DrawStar1.KnifeK = Val(GetEnlyinf("Knife_K", "DrawStarSet", 0))
-        DrawStar1.KnifeWidth = Val(GetEnlyinf("Knife_LineWidth", "DrawStarSet", 0))
+        DrawStar1.KnifeC = Val(GetSavedSetting("Knife_C", "DrawStarSet", 0))
+        DrawStar1.KnifeM = Val(GetSavedSetting("Knife_M", "DrawStarSet", 0))
+        DrawStar1.KnifeY = Val(GetSavedSetting("Knife_Y", "DrawStarSet", 0))
+        DrawStar1.KnifeK = Val(GetSavedSetting("Knife_K", "DrawStarSet", 0))
+        DrawStar1.KnifeWidth = Val(GetSavedSetting("Knife_LineWidth", "DrawStarSet", 0))
 
         ' A zero line width is replaced with 0.2.
         If DrawStar1.KnifeWidth = 0 Then
@@ -234,11 +234,11 @@ Public Class BA001_其他稿件
 
 
         'KLine
-        DrawStar1.KlineC = Val(GetEnlyinf("Kline_C", "DrawStarSet", 0))
-        DrawStar1.KlineM = Val(GetEnlyinf("Kline_M", "DrawStarSet", 0))
-        DrawStar1.KlineY = Val(GetEnlyinf("Kline_Y", "DrawStarSet", 0))
-        DrawStar1.KlineK = Val(GetEnlyinf("Kline_K", "DrawStarSet", 0))
-        DrawStar1.KlineWidth = Val(GetEnlyinf("Line_LineWidth", "DrawStarSet", 0))
+        DrawStar1.KlineC = Val(GetSavedSetting("Kline_C", "DrawStarSet", 0))
+        DrawStar1.KlineM = Val(GetSavedSetting("Kline_M", "DrawStarSet", 0))
+        DrawStar1.KlineY = Val(GetSavedSetting("Kline_Y", "DrawStarSet", 0))
+        DrawStar1.KlineK = Val(GetSavedSetting("Kline_K", "DrawStarSet", 0))
+        DrawStar1.KlineWidth = Val(GetSavedSetting("Line_LineWidth", "DrawStarSet", 0))
 
         ' The width read above is also 0 when unset, and falls back to 0.2 like the cutting-line
         ' width.

@@ -194,11 +194,11 @@ Public Class BA001_卷宗夾
     End Sub
 
     Private Sub StarUp_frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        DrawStar1.KnifeC = Val(GetEnlyinf("Knife_C", "DrawStarSet", 0))
-        DrawStar1.KnifeM = Val(GetEnlyinf("Knife_M", "DrawStarSet", 0))
-        DrawStar1.KnifeY = Val(GetEnlyinf("Knife_Y", "DrawStarSet", 0))
-        DrawStar1.KnifeK = Val(GetEnlyinf("Knife_K", "DrawStarSet", 0))
-        DrawStar1.KnifeWidth = Val(GetEnlyinf("Knife_LineWidth", "DrawStarSet", 0))
+        DrawStar1.KnifeC = Val(GetSavedSetting("Knife_C", "DrawStarSet", 0))
+        DrawStar1.KnifeM = Val(GetSavedSetting("Knife_M", "DrawStarSet", 0))
+        DrawStar1.KnifeY = Val(GetSavedSetting("Knife_Y", "DrawStarSet", 0))
+        DrawStar1.KnifeK = Val(GetSavedSetting("Knife_K", "DrawStarSet", 0))
+        DrawStar1.KnifeWidth = Val(GetSavedSetting("Knife_LineWidth", "DrawStarSet", 0))
         ' A width of 0, which includes a missing setting, becomes 0.2.
         If DrawStar1.KnifeWidth = 0 Then DrawStar1.KnifeWidth = 0.2
         ' Val gives 0 for a missing or non-numeric setting, so all four channels at 0 counts as
@@ -209,12 +209,12 @@ Public Class BA001_卷宗夾
             DrawStar1.KnifeC = 100
         Else
         End If
-        DrawStar1.KlineC = Val(GetEnlyinf("Kline_C", "DrawStarSet", 0))
-        DrawStar1.KlineM = Val(GetEnlyinf("Kline_M", "DrawStarSet", 0))
-        DrawStar1.KlineY = Val(GetEnlyinf("Kline_Y", "DrawStarSet", 0))
-        DrawStar1.KlineK = Val(GetEnlyinf("Kline_K", "DrawStarSet", 0))
+        DrawStar1.KlineC = Val(GetSavedSetting("Kline_C", "DrawStarSet", 0))
+        DrawStar1.KlineM = Val(GetSavedSetting("Kline_M", "DrawStarSet", 0))
+        DrawStar1.KlineY = Val(GetSavedSetting("Kline_Y", "DrawStarSet", 0))
+        DrawStar1.KlineK = Val(GetSavedSetting("Kline_K", "DrawStarSet", 0))
         ' The crease width is read from the key Line_LineWidth, not from a Kline_ key.
-        DrawStar1.KlineWidth = Val(GetEnlyinf("Line_LineWidth", "DrawStarSet", 0))
+        DrawStar1.KlineWidth = Val(GetSavedSetting("Line_LineWidth", "DrawStarSet", 0))
         If DrawStar1.KlineWidth = 0 Then DrawStar1.KlineWidth = 0.2
         ' All four crease channels at 0 counts as unset and falls back to K100. A saved 0/0/0/0 is
         ' replaced in the same way.

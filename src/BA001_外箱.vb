@@ -217,11 +217,11 @@ Public Class BA001_外箱
 
         '--------------------刀模顏色----------------------
 
-        DrawStar1.KnifeC = Val(GetEnlyinf("Knife_C", "DrawStarSet", 0))
-        DrawStar1.KnifeM = Val(GetEnlyinf("Knife_M", "DrawStarSet", 0))
-        DrawStar1.KnifeY = Val(GetEnlyinf("Knife_Y", "DrawStarSet", 0))
-        DrawStar1.KnifeK = Val(GetEnlyinf("Knife_K", "DrawStarSet", 0))
-        DrawStar1.KnifeWidth = Val(GetEnlyinf("Knife_LineWidth", "DrawStarSet", 0))
+        DrawStar1.KnifeC = Val(GetSavedSetting("Knife_C", "DrawStarSet", 0))
+        DrawStar1.KnifeM = Val(GetSavedSetting("Knife_M", "DrawStarSet", 0))
+        DrawStar1.KnifeY = Val(GetSavedSetting("Knife_Y", "DrawStarSet", 0))
+        DrawStar1.KnifeK = Val(GetSavedSetting("Knife_K", "DrawStarSet", 0))
+        DrawStar1.KnifeWidth = Val(GetSavedSetting("Knife_LineWidth", "DrawStarSet", 0))
         ' A width of 0 would draw an invisible line. It falls back to 0.2.
         If DrawStar1.KnifeWidth = 0 Then DrawStar1.KnifeWidth = 0.2
         ' The default applies only when all four channels are 0. A single non-zero channel keeps
@@ -231,11 +231,11 @@ Public Class BA001_外箱
             DrawStar1.KnifeC = 100
         End If
         '-------------------------------輔助線色彩-----------------------
-        DrawStar1.KlineC = Val(GetEnlyinf("Kline_C", "DrawStarSet", 0))
-        DrawStar1.KlineM = Val(GetEnlyinf("Kline_M", "DrawStarSet", 0))
-        DrawStar1.KlineY = Val(GetEnlyinf("Kline_Y", "DrawStarSet", 0))
-        DrawStar1.KlineK = Val(GetEnlyinf("Kline_K", "DrawStarSet", 0))
-        DrawStar1.KlineWidth = Val(GetEnlyinf("Line_LineWidth", "DrawStarSet", 0))
+        DrawStar1.KlineC = Val(GetSavedSetting("Kline_C", "DrawStarSet", 0))
+        DrawStar1.KlineM = Val(GetSavedSetting("Kline_M", "DrawStarSet", 0))
+        DrawStar1.KlineY = Val(GetSavedSetting("Kline_Y", "DrawStarSet", 0))
+        DrawStar1.KlineK = Val(GetSavedSetting("Kline_K", "DrawStarSet", 0))
+        DrawStar1.KlineWidth = Val(GetSavedSetting("Line_LineWidth", "DrawStarSet", 0))
         If DrawStar1.KlineWidth = 0 Then DrawStar1.KlineWidth = 0.2
 
         ' Same rule for the guide line. An all-zero colour becomes K=100 only.

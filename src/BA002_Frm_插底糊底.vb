@@ -317,7 +317,7 @@ Sub 插底糊底盒()
 
 
     If TongBuckChkBox.Checked = True Then
-        Call TonugLine1(Ax(13), Ay(13), SW, TongueHi, TongueWid, 1, "up") '勾插舌
+        Call TongueLine1(Ax(13), Ay(13), SW, TongueHi, TongueWid, 1, "up") '勾插舌
         KLineX(5) = DrawStar1.Kline_X(1)
         KLINEY(5) = DrawStar1.Kline_Y(1)
         KLineX(6) = DrawStar1.Kline_X(2)

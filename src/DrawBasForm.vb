@@ -27,7 +27,7 @@ Public Class DrawBasForm
 
         InitializeComponent()
     End Sub
-    Public Overridable Sub PaperSizeChend()
+    Public Overridable Sub PaperSizeChanged()
     End Sub
 #Region "關閉程式"
 
@@ -40,14 +40,14 @@ Public Class DrawBasForm
     End Sub
 
 #End Region
-    Private bInitFlage As Boolean
-    Public Property InitFlage() As Boolean
+    Private bInitFlag As Boolean
+    Public Property InitFlag() As Boolean
 
         Set(ByVal Value As Boolean)
-            bInitFlage = Value
+            bInitFlag = Value
         End Set
         Get
-            InitFlage = bInitFlage
+            InitFlag = bInitFlag
         End Get
 
     End Property
@@ -62,7 +62,7 @@ Public Class DrawBasForm
     End Function
 
     Private Sub DrawBasForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        bInitFlage = False
+        bInitFlag = False
         Me.Text = SoftTitle
         ' When the saved text matches a list item, this selects it and raises
         ' SelectedIndexChanged, which sets CorelVer.

@@ -617,7 +617,7 @@ Module DrawStar1
     ''' <summary>
     ''' Reads a saved setting of the program, DefaultValue when there is none.
     ''' </summary>
-    Public Function GetEnlyinf(ByVal Key As String, ByVal Section As String, ByVal DefaultValue As Object) As String
+    Public Function GetSavedSetting(ByVal Key As String, ByVal Section As String, ByVal DefaultValue As Object) As String
         Return GetSetting("PribeNia", Section, Key, CStr(DefaultValue))
     End Function
     Public Sub 呼叫下載程式(ByVal Filename As String)

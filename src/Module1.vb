@@ -13,7 +13,7 @@ Module Module1
 
     ''' <summary>
     ''' crv is the shared curve that LineGO1, LeftRadianNew, 插勾底, 插底左右, 插底母, 插底公, DrawLineArta1,
-    ''' TonugLine1 and BoxEarNew1/2 append subpaths to. It must already hold a curve before any of
+    ''' TongueLine1 and BoxEarNew1/2 append subpaths to. It must already hold a curve before any of
     ''' them run. LineGOB replaces it every time it is called.
     ''' </summary>
     Public crv As Object    '曲線集
@@ -314,7 +314,7 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     ''' mainModule.TongueBuckle in the gap. Example, L 10 and tw 4: lines from x to x+3 and from x+7
     ''' to x+10.
     ''' </summary>
-    Public Function TonugLine(ByRef x As Single, ByRef y As Single, ByRef L As Single, ByRef TL As Single, ByRef tw As Single, ByRef TR As Single, ByRef UpDown As String)
+    Public Function TongueLine(ByRef x As Single, ByRef y As Single, ByRef L As Single, ByRef TL As Single, ByRef tw As Single, ByRef TR As Single, ByRef UpDown As String)
         Dim Kline_X(20) As Single  '前片形
         Dim Kline_Y(20) As Single  '前片形
         Dim TH As Single
@@ -335,7 +335,7 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         Kline_X(3) = Kline_X(0) + L
         Kline_Y(3) = Kline_Y(1)
         LineGO1(Kline_X, Kline_Y, 0, 1, 0)
-        TonugLine = mainModule.TongueBuckle(Kline_X(1), Kline_Y(1) - TH, TL, tw, TR, UpDown)
+        TongueLine = mainModule.TongueBuckle(Kline_X(1), Kline_Y(1) - TH, TL, tw, TR, UpDown)
         LineGO1(Kline_X, Kline_Y, 2, 3, 0)
     End Function
 
@@ -1616,9 +1616,9 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
 
     End Sub
     ''' <summary>
-    ''' Same layout as TonugLine, drawn into crv with mainModule.TongueBuckle1, and returns nothing.
+    ''' Same layout as TongueLine, drawn into crv with mainModule.TongueBuckle1, and returns nothing.
     ''' </summary>
-    Public Sub TonugLine1(ByRef x As Single, ByRef y As Single, ByRef L As Single, ByRef TL As Single, ByRef tw As Single, ByRef TR As Single, ByRef UpDown As String)
+    Public Sub TongueLine1(ByRef x As Single, ByRef y As Single, ByRef L As Single, ByRef TL As Single, ByRef tw As Single, ByRef TR As Single, ByRef UpDown As String)
 
         Dim Kline_X(20) As Single  '前片形
         Dim Kline_Y(20) As Single  '前片形

@@ -1,9 +1,9 @@
 Imports System.Threading
 Imports System.Globalization
 Public Class frmBase
-    Private bInitFlage As Boolean
+    Private bInitFlag As Boolean
     Private Sub frmBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        bInitFlage = False
+        bInitFlag = False
         Me.Text = SoftTitle
         ' Setting Text to a list item can raise SelectedIndexChanged, which sets CorelVer before
         ' the user touches the box.
@@ -47,12 +47,12 @@ Public Class frmBase
     End Sub
     Public Overridable Sub ShowPicture()
     End Sub
-    Public Property InitFlage() As Boolean
+    Public Property InitFlag() As Boolean
         Get
-            Return (bInitFlage)
+            Return (bInitFlag)
         End Get
         Set(Value As Boolean)
-            bInitFlage = Value
+            bInitFlag = Value
         End Set
     End Property
 #Region "軟體選擇"
@@ -107,14 +107,14 @@ Public Class frmBase
     Private Sub RadioButtonA3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonA3A.CheckedChanged
     End Sub
     ''' <summary>
-    ''' Switching sizes raises CheckedChanged on both the old and the new button, so PaperSizeChend
+    ''' Switching sizes raises CheckedChanged on both the old and the new button, so PaperSizeChanged
     ''' runs twice for one change.
     ''' </summary>
     Private Sub RadioButtonA1A_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonA1A.CheckedChanged, RadioButtonA2A.CheckedChanged,
         RadioButtonA3A.CheckedChanged, RadioButtonA4A.CheckedChanged
-        PaperSizeChend()
+        PaperSizeChanged()
     End Sub
-    Public Overridable Sub PaperSizeChend()
+    Public Overridable Sub PaperSizeChanged()
     End Sub
 #End Region
     Public Overridable Sub CloseMe()
@@ -123,10 +123,10 @@ Public Class frmBase
     End Sub
 
     Private Sub Tex_PaperDepthA_TextChanged(sender As Object, e As EventArgs) Handles Tex_PaperDepthA.TextChanged
-        ' This fires on every keystroke, so SetPaperSizeChend can receive empty or partial text.
-        SetPaperSizeChend()
+        ' This fires on every keystroke, so SetPaperSizeChanged can receive empty or partial text.
+        SetPaperSizeChanged()
     End Sub
-    Public Overridable Sub SetPaperSizeChend()
+    Public Overridable Sub SetPaperSizeChanged()
     End Sub
 
     Private Sub Chk_GuideLine_A_CheckedChanged(sender As Object, e As EventArgs) Handles Chk_GuideLine_A.CheckedChanged

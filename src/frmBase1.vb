@@ -1,10 +1,10 @@
 Public Class frmBase1
-    Private bInitFlage As Boolean
+    Private bInitFlag As Boolean
 
     Private Sub frmBase_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
-        ' Reset on each load. Derived forms read and set it through InitFlage.
-        bInitFlage = False
+        ' Reset on each load. Derived forms read and set it through InitFlag.
+        bInitFlag = False
 
         Me.Text = DrawStar1.SoftTitle
         Comb_CorelVer.Text = My.Settings.CorelVer
@@ -70,12 +70,12 @@ Public Class frmBase1
     End Sub
 
 
-    Public Property InitFlage() As Boolean
+    Public Property InitFlag() As Boolean
         Get
-            Return bInitFlage
+            Return bInitFlag
         End Get
         Set(ByVal value As Boolean)
-            bInitFlage = value
+            bInitFlag = value
         End Set
     End Property
 
@@ -150,16 +150,16 @@ Public Class frmBase1
 
     ''' <summary>
     ''' This also handles A2A, A3A and A4A. CheckedChanged fires for both the button being cleared
-    ''' and the one being set, so PaperSizeChend runs twice per switch.
+    ''' and the one being set, so PaperSizeChanged runs twice per switch.
     ''' </summary>
     Private Sub RadioButtonA1A_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButtonA1A.CheckedChanged, RadioButtonA2A.CheckedChanged, RadioButtonA3A.CheckedChanged, RadioButtonA4A.CheckedChanged
 
 
-        PaperSizeChend()
+        PaperSizeChanged()
 
     End Sub
 
-    Public Overridable Sub PaperSizeChend()
+    Public Overridable Sub PaperSizeChanged()
 
     End Sub
 
@@ -170,10 +170,10 @@ Public Class frmBase1
 
     Private Sub Tex_PaperDepthA_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Tex_PaperDepthA.TextChanged
 
-        SetPaperSizeChend()
+        SetPaperSizeChanged()
     End Sub
 
-    Public Overridable Sub SetPaperSizeChend()
+    Public Overridable Sub SetPaperSizeChanged()
 
     End Sub
 
