@@ -8,10 +8,8 @@ Partial Module mainModule
         Dim nL As Single, L1 As Single, L2 As Single, L3 As Single, L4 As Single, L5 As Single, L6 As Single
         Dim lx(30) As Single
         Dim ly(30) As Single
-        Dim Ltp As String, TapeSizeTotal As Single, nTapeTotal As Single
         Dim EleSize As Single, EleTab As Single, Tabsize As Single, Actsize As Single
-        Dim TapeSize1 As Single, nTapeSize1 As Single, nTapeSize2 As Single
-        Dim no1Size As Single, no2LSize As Single, no2USize As Single, no2Size As Single, no3LSize As Single, no3USize As Single, no3Size As Single
+        Dim no1Size As Single, no2Size As Single, no3LSize As Single, no3USize As Single
         Dim txtOff As Single, rOffset As Single
 
         Dim objects(20) As Object '記錄該段所建立的物件列表以利後續進行焊接

@@ -50,8 +50,6 @@ Partial Module mainModule
 
         Dim ObjX(20) As Single
         Dim ObjY(20) As Single
-        Dim CurvX(10) As Single
-        Dim CurvY(10) As Single
         Dim Ts As Single
         Dim TH1 As Single
         TH1 = Th

@@ -39,7 +39,6 @@ Partial Module mainModule
         Dim CH1, H1, H2, H3, H4, W2, W4, L8, LF1 As Single
         Dim Circleh, circlew As Single
         Dim x9, Y9, x11, y11, x22, y22 As Double
-        Dim aa(10)
         ReDim X1(50)
         ReDim Y1(50)
         Dim soo

@@ -2,10 +2,9 @@ Module 零件
     ''本子，KL，母孔
     Sub 母子扣(ByVal x As Single, ByVal y As Single, ByVal SL As Single, ByVal SH As Single, ByVal Walensize As Single,
                ByVal TonW As Single, ByVal TonH As Single, ByVal tonWD As Single, ByVal tonWH As Single, ByVal UporDown As Integer)
-        Dim i, c, R, sr, sc As Single
+        Dim R As Single
         Dim cx(15), cy(15) As Single
         Dim Boxcx(10), Boxcy(10) As Single
-        Dim f(20)
         R = TonH / 2
         ' Branch 0 draws only the tongue outline from x, y and stores no Kline points, so values
         ' left by an earlier part remain.
@@ -63,11 +62,9 @@ Module 零件
     End Sub
     '舌扣3   2016/1/15  向上扣及向下扣
     Sub 舌扣三(ByVal X As Single, ByVal Y As Single, ByVal TonW As Single, ByVal TonH As Single, ByVal P_dh As Single, ByVal UpDn As Short)
-        Dim Kx(40), Ky(40) As Single
         Dim a As Single
         Dim Lx(30), Ly(30) As Single
         Dim cx(10), cy(10) As Single
-        Dim f(10)
         ' a is one fifth of TonH. The shoulder curves span a, and the tip line ends up TonH from
         ' Y.
         a = TonH / 5
@@ -180,7 +177,6 @@ Module 零件
     ''半圓弧
     Sub 半圓(ByRef Rad_X1 As Single, ByRef Rad_Y1 As Single, ByRef RadiusLong As Single, ByRef RL As Short, ByRef Direction As Short)
         ''  RL rotation  0-3方向  0-5大小切割
-        Dim Lx, ly As Short
         Dim i, cx, rx, ry, mx, rys, rxs, ryb, ryc, rxe, rye As Single
         i = Math.Abs(Math.Tan(90) * (RadiusLong / 2))
 
@@ -272,10 +268,9 @@ Module 零件
     ''雙躁超人+雙母子扣 2016/5/2
     Sub 雙母子扣(ByVal x As Single, ByVal y As Single, ByVal SL As Single, ByVal SH As Single, ByVal Walensize As Single,
                ByVal TonW As Single, ByVal TonH As Single, ByVal tonWD As Single, ByVal tonWH As Single, ByVal UporDown As Integer)
-        Dim i, c, R, sr, sc As Single
+        Dim R As Single
         Dim cx(15), cy(15) As Single
         Dim Boxcx(10), Boxcy(10) As Single
-        Dim f(20)
         R = TonH / 2
         ' Branch 0 draws only the tongue outline and stores no Kline points.
         If UporDown = 0 Then
@@ -346,7 +341,7 @@ Module 零件
         Dim R As Single
         Dim f(10)
         Dim Lx(20), Ly(20) As Single
-        Dim BH, BW As Single
+        Dim BW As Single
         R = H / 4
         ' The corner radius is a quarter of H but at most W/3, which leaves a flat top of at least
         ' W/3. H 12 and W 6 give R = 2 and a flat of 2.
@@ -428,7 +423,7 @@ Module 零件
         Dim Ix(12), Iy(12) As Single
         Dim BW, BH As Single
         Dim BoxThick, Bir_x As Single
-        Dim BHa, BHb, BHc, BHd, BHe, KL_x, KL_y As Single
+        Dim BHa, BHb, BHc, BHd, BHe, KL_x As Single
         ' All sizes derive from the inputs. With EarSize1 10 and B_Size 2, BW is 2, BHa 1, BHb
         ' 1.2, KL_x 1, Bir_x 3 and BoxThick 4.
         BoxThick = B_Size * 2
@@ -601,7 +596,7 @@ Module 零件
         Dim Ix(12), Iy(12) As Single
         Dim BW, BH As Single
         Dim BoxThick, Bir_x As Single
-        Dim BHa, BHb, BHc, BHd, BHe, KL_x, KL_y As Single
+        Dim BHa, BHb, BHc, BHd, BHe, KL_x As Single
         ' Same derived sizes as BoxEarNew3; with EarSize1 10 and B_Size 2, BW is 2 and BoxThick 4.
         BoxThick = B_Size * 2
         BH = EarSize1
@@ -763,8 +758,8 @@ Module 零件
         '-------------
         Dim Ix(10), Iy(10) As Single
         Dim BW, BH As Single
-        Dim BoxThick, Bir_x As Single
-        Dim BHa, BHb, BHc, BHd, BHe, KL_x, KL_y As Single
+        Dim Bir_x As Single
+        Dim BHa, BHb, BHc, BHd, BHe, KL_x As Single
         BH = EarSize1
         BW = EarSize1 * 0.2
         BHa = BW / 2
@@ -913,8 +908,7 @@ Module 零件
     Sub 標準上蓋(ByVal y As Single, ByVal x As Single, ByVal w As Single, ByVal H As Single, ByVal InsertSize As Single,
                    ByVal Tw As Single, ByVal UD As Short)
         Dim Ux(30), Uy(30) As Single
-        Dim Uh, c As Single
-        Dim f(12)
+        Dim c As Single
         ' c is two thirds of InsertSize, truncated to one decimal by Int. InsertSize 5 gives
         ' 3.333, then 33.33, then Int 33, so c = 3.3. Int rounds down, so a negative InsertSize
         ' moves c further from zero.
