@@ -40,23 +40,18 @@ Partial Module mainModule
         End Select
         Select Case RL
             Case 0, 2
-                Dim obook As Object = crv.CreateSubPath(Rad_X1, Rad_Y1)
-                obook.AppendCurveSegment2(X2, Y2, X1, Y1, X2, Y2)
-                obook = Nothing
+                crv.CreateSubPath(Rad_X1, Rad_Y1).AppendCurveSegment2(X2, Y2, X1, Y1, X2, Y2)
             Case Else
-                Dim obook As Object = crv.CreateSubPath(Rad_X1, Rad_Y1)
-                obook.AppendCurveSegment2(X2, Y2, X1, Y1, X2, Y2)
-                obook = Nothing
+                crv.CreateSubPath(Rad_X1, Rad_Y1).AppendCurveSegment2(X2, Y2, X1, Y1, X2, Y2)
         End Select
     End Sub
     Sub UsersName(ByVal loctx As Single, ByVal locty As Single, ByVal Namestr As String)
         Dim W As Object
-        Dim TextShape As Object
         ' Each page is activated first so that the label lands on that page's active layer. Every
         ' page gets the same text.
         For Each W In DRAW.ActiveDocument.Pages
             W.Activate()
-            TextShape = W.ActiveLayer.CreateArtisticText(loctx, locty, "DrawStar 設計之星  Size: " & Namestr, Font:="Arial", Size:=12)
+            W.ActiveLayer.CreateArtisticText(loctx, locty, "DrawStar 設計之星  Size: " & Namestr, Font:="Arial", Size:=12)
         Next
     End Sub
     ''' <summary>

@@ -41,7 +41,6 @@ Partial Module mainModule
         Dim x9, Y9, x11, y11, x22, y22 As Double
         ReDim X1(50)
         ReDim Y1(50)
-        Dim soo
 
         CH1 = 1
         H1 = 3
@@ -89,9 +88,7 @@ Partial Module mainModule
 
         ' The curve starts where point 3 ended and finishes at point 4, bridging the two polylines
         ' into one outline.
-        soo = crv.CreateSubPath(x9, Y9)
-        soo.AppendCurveSegment2(x22, y22, x11, y11, x22, y22)
-        soo = Nothing
+        crv.CreateSubPath(x9, Y9).AppendCurveSegment2(x22, y22, x11, y11, x22, y22)
         X1(4) = LeftX + W4
         Y1(4) = BaseY - H4 - (H2 - H4) / 2
         X1(5) = LeftX + W4 + Circleh
@@ -170,9 +167,7 @@ Partial Module mainModule
         y22 = BaseY - H4 - (H2 - H4) / 2
 
 
-        soo = crv.CreateSubPath(x9, Y9)
-        soo.AppendCurveSegment2(x22, y22, x11, y11, x22, y22)
-        soo = Nothing
+        crv.CreateSubPath(x9, Y9).AppendCurveSegment2(x22, y22, x11, y11, x22, y22)
         X1(4) = LeftX + W4
         Y1(4) = BaseY - H4 - (H2 - H4) / 2
         X1(5) = LeftX + W4 + Circleh
@@ -233,7 +228,6 @@ Partial Module mainModule
         '定义对象
         Dim LeftD As Object
         Dim RightD As Object
-        Dim DD As Object
         '定义左侧标注对象
         LeftD = DRAW.CreateSnapPoint(x1, y)
         '定义右侧标注对象
@@ -248,7 +242,7 @@ Partial Module mainModule
         End If
 
 
-        DD = DRAW.ActiveLayer.CreateLinearDimension(cdrLinearDimensionType.cdrDimensionHorizontal, LeftD, RightD, True, , ll, cdrDimensionStyle.cdrDimensionStyleDecimal, Units:=cdrDimensionLinearUnits.cdrDimensionUnitCentimeters)
+        DRAW.ActiveLayer.CreateLinearDimension(cdrLinearDimensionType.cdrDimensionHorizontal, LeftD, RightD, True, , ll, cdrDimensionStyle.cdrDimensionStyleDecimal, Units:=cdrDimensionLinearUnits.cdrDimensionUnitCentimeters)
 
     End Sub
 
