@@ -157,12 +157,10 @@ Partial Module mainModule
         Dim Bty() As Single
         Dim Bobject(10) As Object
         Dim addSize As Single
-        Dim rsize As Single
         Dim i As Single
         ReDim Btx(30)
         ReDim Bty(30)
         addSize = 1
-        rsize = 2
         Btx(0) = x
         Bty(0) = y
         Btx(1) = x + P_depth
@@ -245,17 +243,10 @@ Partial Module mainModule
     End Sub
     '燕尾底:透明窗一體成型;
     Public Sub HangPart(ByVal x As Single, ByVal y As Single, ByVal SW As Single, ByVal SH As Single, ByVal Yb As Single)
-        Dim OriginX As Single, OriginY As Single, dimension As Single, FoldingWidth As Single, LockingWidth As Single
-        Dim LockingHeight As Single, OuterFoldWidth As Single
-        Dim LittleHoleSize As Single
         Dim TempX() As Single, TempY() As Single
         Dim objects(10) As Object
         ReDim TempX(20)
         ReDim TempY(20)
-        FoldingWidth = OriginY
-        OuterFoldWidth = OriginX + SW + SH + dimension
-        LockingHeight = FoldingWidth + SH - LittleHoleSize
-        LockingWidth = OuterFoldWidth + SW - (dimension * 2)
         TempX(1) = x
         TempY(1) = y
 

@@ -221,10 +221,9 @@ Lableone:   CheckCorel = False
     Function handBoxupr(ByVal x As Single, ByVal y As Single, _
                         ByVal EARSIZE1 As Single, ByVal BoxWidthSize As Single, ByVal lr As Integer, _
                         ByVal S_tanSize_W As Single, ByVal Typ As Short)
-        Dim SL_Text_1, TSize, SkolsizeH, ESKsize, BoxAa As Single
-        Dim SlopeX, SlopeH, SlopeW As Single
+        Dim ESKsize, BoxAa As Single
         Dim XcHex(30) As Single, YcHex(30) As Single, BoxTool As String
-        Dim RadToDiretion, RadLR, CDA, DA, DCA, TTA, TTB, SBee_X, SBee_Y, SBee_W As Single
+        Dim RadToDiretion, RadLR, CDA, DA As Single
         Dim XL1(30) As Single, Yl1(30) As Single, XL(30) As Single, Yl(30) As Single, tanGNum As Single
         Dim sh(30)
 
@@ -254,20 +253,18 @@ Lableone:   CheckCorel = False
 
         XcHex(1) = XcHex(0) : YcHex(1) = YcHex(0) + BoxWidthSize - CDA
         LineGO1(XcHex, YcHex, 0, 1, 0)
-        TTA = BoxWidthSize : DCA = CDA : TTB = BoxWidthSize : tanGNum = DrawStar1.SW / 2 / BoxAa * (BoxAa - ESKsize) : SBee_X = x : SBee_Y = y + BoxWidthSize - CDA : SBee_W = CDA
+        tanGNum = DrawStar1.SW / 2 / BoxAa * (BoxAa - ESKsize)
 
         XcHex(3) = x : YcHex(3) = y + BoxWidthSize - CDA
         LeftRadianNew(XcHex(3), YcHex(3), CDA, RadLR, 0, 0)
 
         XcHex(4) = x + CDA : YcHex(4) = y + BoxWidthSize
         XcHex(5) = XcHex(4) + (ESKsize - (CDA + RadToDiretion)) : YcHex(5) = YcHex(4)
-        SkolsizeH = x + (ESKsize - (CDA - RadToDiretion))
         LineGO1(XcHex, YcHex, 4, 5, 0)
         LeftRadianNew(XcHex(5), YcHex(5), RadToDiretion, RadLR, 1, 1)
 
         XcHex(6) = XcHex(5) + RadToDiretion : YcHex(6) = YcHex(5) - RadToDiretion
         XcHex(7) = XcHex(6) : YcHex(7) = y + BoxWidthSize - tanGNum
-        TSize = SkolsizeH - SL_Text_1 + CDA + SBee_W : SlopeH = BoxWidthSize - tanGNum : SlopeW = tanGNum : SlopeX = TSize * SlopeW / SlopeH + TSize
 
         XcHex(8) = XcHex(6) + (BoxAa - ESKsize) : YcHex(8) = y + BoxWidthSize
         XcHex(9) = XcHex(8) + CDbl(BoxTool) - 0.3 : YcHex(9) = y + BoxWidthSize
@@ -314,10 +311,7 @@ Lableone:   CheckCorel = False
         XcHex(17) = XcHex(16) + (XcHex(5) - XcHex(4)) : YcHex(17) = YcHex(16)
         LineGO1(XcHex, YcHex, 16, 17, 0)
 
-        SBee_X = x + DrawStar1.SL - (CDA)
-        SBee_Y = y + BoxWidthSize : SBee_W = CDA
-
-        LeftRadianNew(XcHex(17), YcHex(17), SBee_W, RadLR, 1, 1)
+        LeftRadianNew(XcHex(17), YcHex(17), CDA, RadLR, 1, 1)
 
         XL(0) = x + DrawStar1.SL : Yl(0) = y + BoxWidthSize - CDA
         XL(1) = x + DrawStar1.SL : Yl(1) = y
