@@ -222,22 +222,22 @@ Partial Module mainModule
     Public Sub HandboxLRearOutLine(ByVal LOCATEX As Single, ByVal LocateY As Single, ByVal EarHeight As Single, ByVal RL As Integer)
         Dim X() As Single
         Dim Y() As Single
-        Dim addY As Single
+        Dim addX As Single
         ReDim X(30)
         ReDim Y(30)
         ' RL = -1 widens the outline by 0.5. Height always gets 0.5 extra.
         If RL = -1 Then
-            addY = 0.5
+            addX = 0.5
         Else
-            addY = 0
+            addX = 0
         End If
         X(1) = LOCATEX
         Y(1) = LocateY
         X(2) = LOCATEX
         Y(2) = LocateY + EarHeight + 0.5
-        X(3) = LOCATEX + SW + addY
+        X(3) = LOCATEX + SW + addX
         Y(3) = LocateY + EarHeight + 0.5
-        X(4) = LOCATEX + SW + addY
+        X(4) = LOCATEX + SW + addX
         Y(4) = LocateY
         LineGOB(X, Y, 1, 4, 10, 10, 0, 0)
     End Sub

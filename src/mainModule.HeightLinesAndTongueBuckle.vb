@@ -8,11 +8,11 @@ Partial Module mainModule
     '标注水平尺寸
     Public Sub SizelineH(ByVal y As Double, ByVal x As Double, ByVal w As Single, ByVal lineheight As Single, Optional ByVal RL As Integer = 0)
         Try
-            Dim x2 As Double = w
+            Dim y2 As Double = w
 
 
             Dim mp1 As Object = DRAW.CreateSnapPoint(x, y)
-            Dim mp2 As Object = DRAW.CreateSnapPoint(x, x2)
+            Dim mp2 As Object = DRAW.CreateSnapPoint(x, y2)
             Dim TxtX As Single
             If RL = 0 Then
                 TxtX = lineheight
@@ -29,9 +29,9 @@ Partial Module mainModule
     '标注水平尺寸1
     Public Sub SizelineH1(ByVal y As Double, ByVal x As Double, ByVal w As Single, Optional ByVal TxtX As Single = 0, Optional ByVal TxtY As Single = 0, Optional ByVal RL As Integer = 0)
         Try
-            Dim x2 As Double = w
+            Dim y2 As Double = w
 
-            DRAW.ActiveLayer.CreateLinearDimension(1, DRAW.CreateSnapPoint(x, y), DRAW.CreateSnapPoint(x, x2), True, TxtX, TxtY, 0, 2, True, 14, 1, True, False, True, "", "", -1, DRAW.ArrowHeads(1), DRAW.CreateCMYKColor(100, 100, 0, 0), "Arial", 10, DRAW.CreateCMYKColor(100, 0, 0, 0))
+            DRAW.ActiveLayer.CreateLinearDimension(1, DRAW.CreateSnapPoint(x, y), DRAW.CreateSnapPoint(x, y2), True, TxtX, TxtY, 0, 2, True, 14, 1, True, False, True, "", "", -1, DRAW.ArrowHeads(1), DRAW.CreateCMYKColor(100, 100, 0, 0), "Arial", 10, DRAW.CreateCMYKColor(100, 0, 0, 0))
 
         Catch ex As Exception
             ' Errors are shown to the user rather than raised, so the caller carries on.

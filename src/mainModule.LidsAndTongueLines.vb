@@ -3,18 +3,18 @@ Partial Module mainModule
 
     ''' <summary>
     ''' Draws one rounded corner from (Rad_X1, Rad_Y1) to a point RadiusLong away on both axes. RL
-    ''' picks the quadrant and Direction decides whether ContralSize shifts the control point along
-    ''' X (0) or Y (other values). For example, with RL=0, RadiusLong=1, ContralSize=0.3 and
+    ''' picks the quadrant and Direction decides whether ControlSize shifts the control point along
+    ''' X (0) or Y (other values). For example, with RL=0, RadiusLong=1, ControlSize=0.3 and
     ''' Direction=0, the control point is (x+0.3, y+1) and the end is (x+1, y+1).
     ''' </summary>
-    Sub LeftRadianaaa(ByVal Rad_X1 As Single, ByVal Rad_Y1 As Single, ByVal RadiusLong As Single, _
-                     ByVal ContralSize As Single, ByVal RL As Integer, ByVal Direction As Integer)
+    Sub LeftRadianSimple(ByVal Rad_X1 As Single, ByVal Rad_Y1 As Single, ByVal RadiusLong As Single, _
+                     ByVal ControlSize As Single, ByVal RL As Integer, ByVal Direction As Integer)
         Dim Xline, YLine As Single
         Dim X1, X2, Y1, Y2 As Single
         If Direction = 0 Then
-            Xline = ContralSize : YLine = 0
+            Xline = ControlSize : YLine = 0
         Else
-            Xline = 0 : YLine = ContralSize
+            Xline = 0 : YLine = ControlSize
         End If
         Select Case RL
             Case 0
@@ -90,20 +90,20 @@ Partial Module mainModule
                Optional ByVal KX() As Single = Nothing, Optional ByVal KY() As Single = Nothing)
         Dim XL(30) As Single, Yl(30) As Single
         Dim LR As Single
-        Dim RadToDiretion As Single
+        Dim CornerRadius As Single
         ' The corner radius is two thirds of InsertSize, truncated to one decimal. For example,
         ' InsertSize=1.6 gives Int(10.66)/10 = 1.0.
-        RadToDiretion = Int(InsertSize / 3 * 2 * 10) / 10
+        CornerRadius = Int(InsertSize / 3 * 2 * 10) / 10
         Select Case UD
             ' In case 0 the lid is built upward from (x, y). The far side ends at x+w because
             ' XL(5)=x+w-R and XL(6)=XL(5)+R.
             Case 0
                 XL(1) = x : Yl(1) = y
                 XL(2) = XL(1) : Yl(2) = Yl(1) + H
-                XL(3) = XL(1) : Yl(3) = Yl(2) + (InsertSize - RadToDiretion)
-                XL(4) = XL(3) + RadToDiretion : Yl(4) = Yl(3) + RadToDiretion
-                XL(5) = XL(3) + (w - RadToDiretion) : Yl(5) = Yl(4)
-                XL(6) = XL(5) + RadToDiretion : Yl(6) = Yl(5) - RadToDiretion
+                XL(3) = XL(1) : Yl(3) = Yl(2) + (InsertSize - CornerRadius)
+                XL(4) = XL(3) + CornerRadius : Yl(4) = Yl(3) + CornerRadius
+                XL(5) = XL(3) + (w - CornerRadius) : Yl(5) = Yl(4)
+                XL(6) = XL(5) + CornerRadius : Yl(6) = Yl(5) - CornerRadius
                 XL(7) = XL(6) : Yl(7) = Yl(2)
                 XL(8) = XL(6) : Yl(8) = Yl(1)
 
@@ -120,10 +120,10 @@ Partial Module mainModule
                 XL(9) = XL(12) : Yl(9) = Yl(11) - 0.1
                 XL(10) = XL(15) : Yl(10) = Yl(9)
                 LineGO1(XL, Yl, 1, 3, 0)
-                LeftRadianNew(XL(3), Yl(3), RadToDiretion, LR, 0, 0)
+                LeftRadianNew(XL(3), Yl(3), CornerRadius, LR, 0, 0)
 
                 LineGO1(XL, Yl, 4, 5, 0)
-                LeftRadianNew(XL(5), Yl(5), RadToDiretion, LR, 1, 1)
+                LeftRadianNew(XL(5), Yl(5), CornerRadius, LR, 1, 1)
                 LineGO1(XL, Yl, 6, 8, 0)
 
                 LineGO1(XL, Yl, 11, 13, 0)
@@ -152,10 +152,10 @@ Partial Module mainModule
             Case 1
                 XL(1) = x : Yl(1) = y
                 XL(2) = XL(1) : Yl(2) = Yl(1) - H
-                XL(3) = XL(1) : Yl(3) = Yl(2) - (InsertSize - RadToDiretion)
-                XL(4) = XL(3) - RadToDiretion : Yl(4) = Yl(3) - RadToDiretion
-                XL(5) = XL(3) - (w - RadToDiretion) : Yl(5) = Yl(4)
-                XL(6) = XL(5) - RadToDiretion : Yl(6) = Yl(3)
+                XL(3) = XL(1) : Yl(3) = Yl(2) - (InsertSize - CornerRadius)
+                XL(4) = XL(3) - CornerRadius : Yl(4) = Yl(3) - CornerRadius
+                XL(5) = XL(3) - (w - CornerRadius) : Yl(5) = Yl(4)
+                XL(6) = XL(5) - CornerRadius : Yl(6) = Yl(3)
                 XL(7) = XL(6) : Yl(7) = Yl(2)
                 XL(8) = XL(6) : Yl(8) = Yl(1)
                 XL(11) = XL(2) : Yl(11) = Yl(2)
@@ -169,9 +169,9 @@ Partial Module mainModule
                 XL(9) = XL(12) : Yl(9) = Yl(11) + 0.1
                 XL(10) = XL(15) : Yl(10) = Yl(9)
                 LineGO(XL, Yl, 1, 3, 0)
-                LeftRadian(XL(3), Yl(3), RadToDiretion, LR, 2, 1)
+                LeftRadian(XL(3), Yl(3), CornerRadius, LR, 2, 1)
                 LineGO(XL, Yl, 4, 5, 0)
-                LeftRadian(XL(5), Yl(5), RadToDiretion, LR, 3, 0)
+                LeftRadian(XL(5), Yl(5), CornerRadius, LR, 3, 0)
                 LineGO(XL, Yl, 6, 8, 0)
 
                 LineGO(XL, Yl, 11, 13, 0)
@@ -194,11 +194,11 @@ Partial Module mainModule
 
         ' Any failure of CreateObject jumps to the label, which returns False and shows the
         ' warning. The error handler is reset before the normal exit.
-        On Error GoTo Lableone
+        On Error GoTo CreateFailed
         DrawStar1.Corelshell = CreateObject(DrawStar1.Corelvision)
         On Error GoTo 0
         Exit Function
-Lableone:   CheckCorel = False
+CreateFailed:   CheckCorel = False
         MsgBox("啟動 DRAW  失敗,請先確認您的系統有安裝這個版本的DRAW, 或者,您可以嘗試先啟動DRAW 再執行DrawStar " & Chr(13) & Chr(10), , )
     End Function
     ''' <summary>
@@ -223,7 +223,7 @@ Lableone:   CheckCorel = False
                         ByVal S_tanSize_W As Single, ByVal Typ As Short)
         Dim ESKsize, BoxAa As Single
         Dim XcHex(30) As Single, YcHex(30) As Single, BoxTool As String
-        Dim RadToDiretion, RadLR, CDA, DA As Single
+        Dim CornerRadius, RadLR, CDA, DA As Single
         Dim XL1(30) As Single, Yl1(30) As Single, XL(30) As Single, Yl(30) As Single, tanGNum As Single
         Dim sh(30)
 
@@ -239,12 +239,12 @@ Lableone:   CheckCorel = False
         If DrawStar1.SL >= DrawStar1.SW + DA + 2 Then
             BoxAa = DrawStar1.SW / 2 : ESKsize = BoxAa / 3 * 2 : CDA = ESKsize / 2
             If CDA < 0.5 Then CDA = 0.5
-            RadToDiretion = 0.5
+            CornerRadius = 0.5
         Else
             BoxAa = (DrawStar1.SL - DA) / 2 / 3 * 2
             ESKsize = BoxAa / 3 * 2 : CDA = ESKsize / 2
             If CDA < 0.5 Then CDA = 0.5
-            RadToDiretion = CDA / 3
+            CornerRadius = CDA / 3
         End If
 
         ' BoxTool is a String, so CDbl converts it back to a number further down.
@@ -259,11 +259,11 @@ Lableone:   CheckCorel = False
         LeftRadianNew(XcHex(3), YcHex(3), CDA, RadLR, 0, 0)
 
         XcHex(4) = x + CDA : YcHex(4) = y + BoxWidthSize
-        XcHex(5) = XcHex(4) + (ESKsize - (CDA + RadToDiretion)) : YcHex(5) = YcHex(4)
+        XcHex(5) = XcHex(4) + (ESKsize - (CDA + CornerRadius)) : YcHex(5) = YcHex(4)
         LineGO1(XcHex, YcHex, 4, 5, 0)
-        LeftRadianNew(XcHex(5), YcHex(5), RadToDiretion, RadLR, 1, 1)
+        LeftRadianNew(XcHex(5), YcHex(5), CornerRadius, RadLR, 1, 1)
 
-        XcHex(6) = XcHex(5) + RadToDiretion : YcHex(6) = YcHex(5) - RadToDiretion
+        XcHex(6) = XcHex(5) + CornerRadius : YcHex(6) = YcHex(5) - CornerRadius
         XcHex(7) = XcHex(6) : YcHex(7) = y + BoxWidthSize - tanGNum
 
         XcHex(8) = XcHex(6) + (BoxAa - ESKsize) : YcHex(8) = y + BoxWidthSize
@@ -305,9 +305,9 @@ Lableone:   CheckCorel = False
             LineGO1(XcHex, YcHex, 6, 15, 0)
 
         End If
-        LeftRadianNew(XcHex(15), YcHex(15), RadToDiretion, RadLR, 0, 0)
+        LeftRadianNew(XcHex(15), YcHex(15), CornerRadius, RadLR, 0, 0)
 
-        XcHex(16) = XcHex(15) + RadToDiretion : YcHex(16) = YcHex(5)
+        XcHex(16) = XcHex(15) + CornerRadius : YcHex(16) = YcHex(5)
         XcHex(17) = XcHex(16) + (XcHex(5) - XcHex(4)) : YcHex(17) = YcHex(16)
         LineGO1(XcHex, YcHex, 16, 17, 0)
 
