@@ -31,7 +31,7 @@ Partial Module mainModule
         Try
             Dim y2 As Double = w
 
-            DRAW.ActiveLayer.CreateLinearDimension(1, DRAW.CreateSnapPoint(x, y), DRAW.CreateSnapPoint(x, y2), True, TxtX, TxtY, 0, 2, True, 14, 1, True, False, True, "", "", -1, DRAW.ArrowHeads(1), DRAW.CreateCMYKColor(100, 100, 0, 0), "Arial", 10, DRAW.CreateCMYKColor(100, 0, 0, 0))
+            DRAW.ActiveLayer.CreateLinearDimension(cdrDimensionVertical, DRAW.CreateSnapPoint(x, y), DRAW.CreateSnapPoint(x, y2), True, TxtX, TxtY, cdrDimensionStyleDecimal, 2, True, cdrDimensionUnitCentimeters, cdrDimensionWithinLine, True, False, True, "", "", -1, DRAW.ArrowHeads(1), DRAW.CreateCMYKColor(100, 100, 0, 0), "Arial", 10, DRAW.CreateCMYKColor(100, 0, 0, 0))
 
         Catch ex As Exception
             ' Errors are shown to the user rather than raised, so the caller carries on.
