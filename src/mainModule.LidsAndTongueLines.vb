@@ -60,7 +60,7 @@ Partial Module mainModule
     ''' "down" mirrors it. For example, with x=0, L=10 and tw=4, "up" gives X values 0, 3, 3.1, 6.9,
     ''' 7 and 10.
     ''' </summary>
-    Function ToungLineHolu(ByVal x As Single, ByVal y As Single, ByVal L As Single, _
+    Function TongueLineHolu(ByVal x As Single, ByVal y As Single, ByVal L As Single, _
                            ByVal tw As Single, ByVal UpDownT As String)
         Dim Xt(20) As Single, Yt(20) As Single
         Dim Shape(10)
@@ -146,7 +146,7 @@ Partial Module mainModule
                 ElseIf Tw = 0 Then
                     LineGO1(XL, Yl, 9, 10, 1)
                 Else
-                    ToungLineHolu(XL(9), Yl(9), XL(10) - XL(9), Tw, "up")
+                    TongueLineHolu(XL(9), Yl(9), XL(10) - XL(9), Tw, "up")
                 End If
             ' Case 1 mirrors case 0 downward and to the left.
             Case 1
@@ -177,8 +177,8 @@ Partial Module mainModule
                 LineGO(XL, Yl, 11, 13, 0)
                 LineGO(XL, Yl, 14, 16, 0)
                 ' The points run leftward here, so XL(9)-XL(10) is the positive length that
-                ' ToungLineHolu expects with "down".
-                If Tw = 0 Then LineGO(XL, Yl, 9, 10, 1) Else ToungLineHolu(XL(9), Yl(9), XL(9) - XL(10), Tw, "down")
+                ' TongueLineHolu expects with "down".
+                If Tw = 0 Then LineGO(XL, Yl, 9, 10, 1) Else TongueLineHolu(XL(9), Yl(9), XL(9) - XL(10), Tw, "down")
         End Select
     End Sub
     ''' <summary>

@@ -959,7 +959,7 @@ Module 零件
                     DrawStar1.Kline_X(1) = Ux(9) : DrawStar1.Kline_Y(1) = Uy(9)
                     DrawStar1.Kline_X(2) = Ux(10) : DrawStar1.Kline_Y(2) = Uy(10)
                 Else
-                    ToungLineHolu(Ux(2), Uy(2), DrawStar1.SW, Tw, "up")
+                    TongueLineHolu(Ux(2), Uy(2), DrawStar1.SW, Tw, "up")
                     DrawStar1.Kline_X(1) = Ux(13) : DrawStar1.Kline_Y(1) = Uy(13)
                     ' (SW - 1.6 - Tw) / 2 is half of what is left of SW after both 0.8 insets and
                     ' the tongue width. SW 30 and Tw 10 give 9.2 on each side, measured inward
@@ -1001,7 +1001,7 @@ Module 零件
                     DrawStar1.Kline_X(1) = Ux(9) : DrawStar1.Kline_Y(1) = Uy(9)
                     DrawStar1.Kline_X(2) = Ux(10) : DrawStar1.Kline_Y(2) = Uy(10)
                 Else
-                    ToungLineHolu(Ux(2), Uy(2), DrawStar1.SW, Tw, "down")
+                    TongueLineHolu(Ux(2), Uy(2), DrawStar1.SW, Tw, "down")
                     DrawStar1.Kline_X(1) = Ux(13) : DrawStar1.Kline_Y(1) = Uy(13)
                     DrawStar1.Kline_X(2) = Ux(13) - (DrawStar1.SW - 1.6 - Tw) / 2 : DrawStar1.Kline_Y(2) = Uy(13)
                     DrawStar1.Kline_X(3) = Ux(16) : DrawStar1.Kline_Y(3) = Uy(16)
