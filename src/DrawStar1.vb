@@ -238,8 +238,8 @@ Module DrawStar1
         EarX(1) = EarX(0)
         EarY(1) = EarY(0) - SH2
 
-        ' For example, SH=20, CornerRadius=4 and SH2=0 give 16/16 = 1. When EarSize - SH2 equals CornerRadius the
-        ' divisor is 0. Single division does not throw, so corner becomes infinity or NaN and is
+        ' For example, SH=20, CornerRadius=4 and SH2=0 give 16/16 = 1. When EarSize - SH2 equals
+        ' CornerRadius the divisor is 0. Single division does not throw, so corner becomes infinity or NaN and is
         ' passed on to the arc calls.
         corner = (CornerRadius * CornerRadius) / (EarSize - SH2 - CornerRadius)
         ' Only DsLeft, dsRight and dsRightUp (2) draw. Any other RL draws nothing.

@@ -340,8 +340,8 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     End Function
 
     ''' <summary>
-    ''' Creates one new shape per call: the open polyline through FirstIndex to LastIndex inclusive, with no
-    ''' fill, the COL outline colour and the name "DrawStar_Line".
+    ''' Creates one new shape per call: the open polyline through FirstIndex to LastIndex inclusive,
+    ''' with no fill, the COL outline colour and the name "DrawStar_Line".
     ''' </summary>
     Public Sub LineGO(ByRef Lox() As Single, ByRef Loy() As Single, ByRef FirstIndex As Short, ByRef LastIndex As Short, ByRef COL As Short)
         Dim Obj As Object
@@ -914,8 +914,8 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
     End Sub
 
     ''' <summary>
-    ''' Builds a closed polygon shape from FirstIndex to LastIndex. The outline comes from SetProperties with
-    ''' width argument 0 and colour CMYK 0/0/0/100, and the fill is uniform CMYK from C, M, y and K.
+    ''' Builds a closed polygon shape from FirstIndex to LastIndex. The outline comes from
+    ''' SetProperties with width argument 0 and colour CMYK 0/0/0/100, and the fill is uniform CMYK from C, M, y and K.
     ''' Returns the shape and leaves crv pointing at this new curve.
     ''' </summary>
     Public Function LineGOB(ByRef Lox() As Single, ByRef Loy() As Single, ByRef FirstIndex As Short, ByRef LastIndex As Short, ByRef C As Short, ByRef M As Short, ByRef y As Short, ByRef K As Short)
@@ -1168,8 +1168,8 @@ NoDraw: MsgBox("啟動 DRAW 失敗,請先確認您的系統有安裝這個版本
         CorelCentimeters = f / 2.545
     End Function
     ''' <summary>
-    ''' Adds one open subpath through points FirstIndex to LastIndex, both inclusive, to crv. It creates no
-    ''' shape and sets no colour. With FirstIndex equal to LastIndex the subpath is a single point.
+    ''' Adds one open subpath through points FirstIndex to LastIndex, both inclusive, to crv. It
+    ''' creates no shape and sets no colour. With FirstIndex equal to LastIndex the subpath is a single point.
     ''' </summary>
     Public Sub LineGO1(ByRef Lox() As Single, ByRef Loy() As Single, ByRef FirstIndex As Short, ByRef LastIndex As Short, ByRef COL As Short)
         Dim i As Integer
